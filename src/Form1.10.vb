@@ -193,7 +193,7 @@ Partial Public Class Form1
             If System.IO.File.Exists(recoverpath + "\ACROpoints.hps") = True Then loadpointsfile(recoverpath + "\ACROpoints.hps")
             ' Disabled here so that only the final stage branch turns it back on.
             Button_NextRound.Enabled = False
-            RichTextBox1.LoadFile(recoverpath + "\AcroBackUp.hbf", RichTextBoxStreamType.PlainText)
+            RichTextBox1.Text = System.IO.File.ReadAllText(recoverpath + "\AcroBackUp.hbf")
             Dim CharLoc As Integer
             CharLoc = InStr(1, RichTextBox1.Text, Chr(10))
             Dim pointer As Integer

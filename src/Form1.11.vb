@@ -10,6 +10,10 @@ Imports System.Runtime.Remoting.Messaging
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
+    Private p As Date
+    Private am As Date
+    Private q As Date
+
     Private Function GenerateLetters()
         'Generates an array of the letters, Adds the array numbers when the Button is clicked, can use up to 1000 but Substantial slowing takes effect after about 100 quite fast up to about 20
         Dim q As Integer = NUD_A.Value + NUD_B.Value + NUD_C.Value + NUD_D.Value + NUD_E.Value + NUD_F.Value + NUD_G.Value + NUD_H.Value + NUD_I.Value + NUD_J.Value + NUD_K.Value + NUD_L.Value + NUD_M.Value + NUD_N.Value + NUD_O.Value + NUD_P.Value + NUD_Q.Value + NUD_R.Value + NUD_S.Value + NUD_T.Value + NUD_U.Value + NUD_V.Value + NUD_W.Value + NUD_X.Value + NUD_Y.Value + NUD_Z.Value + NUD_Wild.Value

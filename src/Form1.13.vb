@@ -1,7 +1,6 @@
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private Declare Function DapiSpeak Lib "vzdapi.dll" (ByVal txt As String, ByVal Timeout As Integer) As Boolean
 
     Private y As Date
     Private aw As Date

@@ -243,6 +243,7 @@ Partial Public Class Form1
         Me.RichTextBox1.Size = New System.Drawing.Size(64, 32)
         Me.RichTextBox1.TabIndex = 46
         Me.RichTextBox1.TabStop = False
+        Me.RichTextBox1.WordWrap = False
         Me.RichTextBox1.Text = "RichTextBox1"
         '
         'delay_num
@@ -472,6 +473,7 @@ Partial Public Class Form1
         Me.RTB_Points.Name = "RTB_Points"
         Me.RTB_Points.Size = New System.Drawing.Size(72, 64)
         Me.RTB_Points.TabIndex = 8
+        Me.RTB_Points.WordWrap = False
         Me.RTB_Points.Text = ""
         '
         'TextBox2

@@ -10,6 +10,13 @@ Imports System.Security.Cryptography.SHA512Managed
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
+    Private roundTimeStart As Date
+    Private roundTimeNow As Date
+    Private dayTimeStart As Date
+    Private dayTimeNow As Date
+    Private monthTimeStart As Date
+    Private monthTimeNow As Date
+
 #Region "Manual Points Modifications"
     ''' <summary>
     ''' Orders all three tables by points, highest first, redraws them and writes them to the points

@@ -12,9 +12,6 @@ Partial Public Class Form1
     Dim Stop3 As Date
     Dim Stop4 As Date
 
-    Private Declare Function DapiIsVZThere Lib "vzdapi.dll" () As Boolean
-    Private Declare Function DapiSpeak Lib "vzdapi.dll" (ByVal txt As String, ByVal Timeout As Integer) As Boolean
-    Private Declare Function DapiESP Lib "vzdapi.dll" (ByVal Avatar As String, ByVal txt As String, ByVal Timeout As Integer) As Boolean
 
 #Region "PointsSubs"
     ''' <summary>

@@ -4,6 +4,8 @@ Imports System.IO
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
+    Private z As Date
+
     Private Sub Form1_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         ' The build version is appended to whatever title the designer set.
         Me.Text = Me.Text + " " + version_no
@@ -39,7 +41,7 @@ Partial Public Class Form1
     ''' lookup.
     ''' </summary>
     Private Function LoadSettings()
-        RichTextBox1.LoadFile(recoverpath + "\AcroBackUp.hbf", RichTextBoxStreamType.PlainText)
+        RichTextBox1.Text = File.ReadAllText(recoverpath + "\AcroBackUp.hbf")
         Dim s1, s2 As Integer
         Dim val As String
         s1 = InStr(RichTextBox1.Text, " ++ Array 1 ++ ")
@@ -347,7 +349,7 @@ Partial Public Class Form1
                     Loop
                     ' The host is whoever spoke the line: the text from the line start to the
                     ' first ": ". With a line feed at 40 and ": " at 46, this is Mid(text, 41, 5).
-                    loop1 = InStr(i, RichTextBox1.Text, ": ")
+                    loop1 = InStr(i + 1, RichTextBox1.Text, ": ")
                     hostname = Mid(RichTextBox1.Text, i + 1, loop1 - i - 1)
                 End If
             End If
@@ -429,7 +431,7 @@ Partial Public Class Form1
         Dim dmn As Integer
         RTB_Points.Clear()
         If StrComp(filename, "") <> 0 Then
-            RTB_Points.LoadFile(filename, RichTextBoxStreamType.PlainText)
+            RTB_Points.Text = File.ReadAllText(filename)
 
             roundpos = InStr(1, RTB_Points.Text, "============Round Points===============")
             finishpos = InStr(1, RTB_Points.Text, "============Daily Points===============")
