@@ -62,15 +62,15 @@ Partial Public Class Form1
             Else
                 CB_Pointsround.Items.Add(tb_pointsmanual.Text)
                 ' Each entry becomes "name = points" plus a line break. The say routines split the
-                ' box text on vbLf, which works because a RichTextBox stores line breaks as a bare
-                ' vbLf.
+                ' box text on vbLf, so the break is a bare vbLf: Mono's RichTextBox keeps a vbCr
+                ' too.
                 rtb_pointsround.AppendText(tb_pointsmanual.Text)
                 rtb_pointsround.AppendText(" = ")
                 tb_pointsmanual.Clear()
                 Total_Round = Total_Round + myarround2.GetValue(counter)
                 tb_pointsmanual.Text = myarround2.GetValue(counter)
                 rtb_pointsround.AppendText(tb_pointsmanual.Text)
-                rtb_pointsround.AppendText(vbCrLf)
+                rtb_pointsround.AppendText(vbLf)
             End If
         Next
         tb_pointsmanual.Clear()
@@ -96,7 +96,7 @@ Partial Public Class Form1
                 Total_Day = Total_Day + myarrday2.GetValue(counter)
                 tb_pointsmanual.Text = myarrday2.GetValue(counter)
                 rtb_pointsday.AppendText(tb_pointsmanual.Text)
-                rtb_pointsday.AppendText(vbCrLf)
+                rtb_pointsday.AppendText(vbLf)
             End If
         Next
         tb_pointsmanual.Clear()
@@ -120,7 +120,7 @@ Partial Public Class Form1
                 Total_Month = Total_Month + myarrmonth2.GetValue(counter)
                 tb_pointsmanual.Text = myarrmonth2.GetValue(counter)
                 rtb_pointsmonth.AppendText(tb_pointsmanual.Text)
-                rtb_pointsmonth.AppendText(vbCrLf)
+                rtb_pointsmonth.AppendText(vbLf)
             End If
         Next
         tb_pointsmanual.Clear()

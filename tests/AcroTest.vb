@@ -69,15 +69,18 @@ Public MustInherit Class AcroTest
     Private Sub Answer(sender As Object, e As EventArgs) Handles Answerer.Tick
         For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) Not Answered.Contains(f)).ToList()
             If box.GetType().Name = "MessageBoxForm" Then
+                Answered.Add(box)
                 Boxes.Add(CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)))
                 Press(box, Reply)
             ElseIf box.GetType().Name = "DialogForm" Then
-                All(box).OfType(Of ComboBox)().First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = DialogFile
-                Press(box, "Open", "Save")
-            Else
-                Continue For
+                Answered.Add(box)
+                ' Confirmed the way its Open or Save button does, without the file view that
+                ' Mono's dialog fills from another thread.
+                Dim dialog As FileDialog = CType(box.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box), FileDialog)
+                dialog.FileName = DialogFile
+                GetType(FileDialog).GetField("disable_form_closed_event", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(dialog, True)
+                box.DialogResult = DialogResult.OK
             End If
-            Answered.Add(box)
         Next
     End Sub
 

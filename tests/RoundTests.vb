@@ -144,4 +144,18 @@ Public Class RoundTests
         Assert.NotEqual("AB", Form.CB_Question.Text)
         Assert.True(Form.Button_NextRound.Enabled)
     End Sub
+    <Theory>
+    <InlineData("RB_1st", "Only your 1st answer counts", "Ant Bee", "Your Acro of ''Ant Bee'' Has Been Accepted")>
+    <InlineData("RB_Last", "Only your Last answer counts", "Arm Box", "Your Acro of ''Ant Bee'' Has Been Accepted|Your Acro of ''Ant Bee!'' Has Been Corrected|Your Change of Acro ''Arm Box'' Has Been Accepted")>
+    <InlineData("RB_Multi", "Multiple Answers are enabled", "Ant Bee!|Arm Box", "Your Acro of ''Ant Bee'' Has Been Accepted|Your Acro of ''Ant Bee!'' Has Been Corrected|Your Acro of ''Arm Box'' Has Been Accepted")>
+    Public Sub EachAnswerModeTakesARepeatedAndAChangedAnswerItsOwnWay(mode As String, announcement As String, kept As String, replies As String)
+        CType(Form.GroupBox_Settings.Controls(mode), RadioButton).Checked = True
+        StartRound("AB")
+        Whisper("Ann: Ant Bee", "Ann: Ant Bee!", "Ann: Arm Box")
+        Form.Button_GetAnswers.PerformClick()
+        Form.Button_GetAnswers.PerformClick()
+        Said("Host: " & announcement)
+        Assert.Equal(kept.Split("|"c), Listed())
+        Assert.Equal(replies.Split("|"c).Select(Function(r) "ESP to Ann: " & r), Room().Split(ChrW(10)).Where(Function(l) l.StartsWith("ESP to ")))
+    End Sub
 End Class
