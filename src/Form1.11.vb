@@ -243,7 +243,7 @@ Partial Public Class Form1
                 If b = -1 Then b = Array.IndexOf(VotePatternAvie, Nothing) : VotePatternAvie.SetValue(AvieNameVote.GetValue(a), b)
                 ' Appends one line per round to the voter's history, for example "Round 3 - "
                 ' followed by the author's name.
-                VotePatternVotes.SetValue(VotePatternVotes.GetValue(b) + "Round " + RoundNumber.ToString + " - " + Avie.GetValue(c) + vbCr, b)
+                VotePatternVotes.SetValue(VotePatternVotes.GetValue(b) + "Round " + RoundNumber.ToString + " - " + Avie.GetValue(c) + vbLf, b)
             End If
             a += 1
         Loop
