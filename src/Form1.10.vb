@@ -202,6 +202,7 @@ Partial Public Class Form1
             ' InStr is 1-based. For "Q\n3\n1\n", CharLoc=2 gives "Q", and pointer=3 starts the
             ' round line "3".
             val = Mid(RichTextBox1.Text, 1, CharLoc - 1)
+            CB_Question.Text = val
             pointer = CharLoc + 1
             CharLoc = InStr(pointer, RichTextBox1.Text, Chr(10))
             TextBox1.Text = Mid(RichTextBox1.Text, pointer, CharLoc - pointer)
