@@ -62,8 +62,8 @@ Partial Public Class Form1
             Else
                 CB_Pointsround.Items.Add(tb_pointsmanual.Text)
                 ' Each entry becomes "name = points" plus a line break. The say routines split the
-                ' box text on vbLf, so the break is a bare vbLf: Mono's RichTextBox keeps a vbCr
-                ' too.
+                ' box text on vbLf, so the break is a bare vbLf; under Mono a vbCrLf would leave a
+                ' vbCr at the end of each spoken line.
                 rtb_pointsround.AppendText(tb_pointsmanual.Text)
                 rtb_pointsround.AppendText(" = ")
                 tb_pointsmanual.Clear()
