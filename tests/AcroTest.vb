@@ -124,6 +124,13 @@ Public MustInherit Class AcroTest
         Return Room().Split(ChrW(10)).Count(Function(l) l = line)
     End Function
 
+    ''' <summary>Add on the points panel: these points to this avatar in the table on view.</summary>
+    Protected Sub Add(name As String, points As Integer)
+        Form.tb_pointsmanual.Text = name
+        Form.NUD_manualadd.Value = points
+        Form.Button_addpoints.PerformClick()
+    End Sub
+
     ''' <summary>Start, then Next Round with these letters: the host is "Host".</summary>
     Protected Sub StartRound(letters As String)
         If Form.Button_start.Enabled Then Form.Button_start.PerformClick()

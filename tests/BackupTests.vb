@@ -86,8 +86,7 @@ Public Class BackupTests
 
     <Fact>
     Public Sub ExitAsksAboutUnsavedPointsAndClosingWritesTheBackup()
-        Form.tb_pointsmanual.Text = "Ann"
-        Form.Button_addpoints.PerformClick()
+        Add("Ann", 0)
         Reply = "No"
         Form.Button_exit.PerformClick()
         Assert.Equal({"!! You Have Not Saved Points !!" & vbLf & "Are you sure you want to Exit ?"}, Boxes)

@@ -1,12 +1,6 @@
 Public Class PointsTests
     Inherits AcroTest
 
-    Private Sub Add(name As String, points As Integer)
-        Form.tb_pointsmanual.Text = name
-        Form.NUD_manualadd.Value = points
-        Form.Button_addpoints.PerformClick()
-    End Sub
-
     Private Shared Function Table(box As RichTextBox) As String
         Return box.Text.Replace(vbCr, "")
     End Function

@@ -8,11 +8,9 @@ Public Class TieBreakerTests
     <Fact>
     Public Sub TieBreakerTakesPicksFromTheCheckedPlayersAndSaysHowFarEachWas()
         Form.Button_start.PerformClick()
-        For Each player As String In {"Ann", "Bob", "Cy"}
-            Form.tb_pointsmanual.Text = player
-            Form.NUD_manualadd.Value = If(player = "Cy", 3, 5)
-            Form.Button_addpoints.PerformClick()
-        Next
+        Add("Ann", 5)
+        Add("Bob", 5)
+        Add("Cy", 3)
         Form.Button_TieBreaker.PerformClick()
         Dim board As String() = Form.CheckedListBox1.Items.Cast(Of String)().ToArray()
         Assert.Equal({"3 - Cy", "5 - Ann", "5 - Bob"}, board.OrderBy(Function(b) b))
