@@ -63,9 +63,11 @@ Partial Public Class Form1
                     x = InStr(l, RichTextBox1.Text, ": ", CompareMethod.Binary)
                     If x < 1 Then x = RichTextBox1.TextLength
                     d = Mid(RichTextBox1.Text, l + 9, x - l - 9)
-                    ' b moves to the end of this line, and the next search starts there. When
-                    ' InStr returns 0, the While condition ends the scan.
+                    ' b moves to the end of this line, and the next search starts there. The last
+                    ' line may have no line feed after it: b then moves past the end, and the While
+                    ' condition ends the scan.
                     b = InStr(x, RichTextBox1.Text, vbLf, CompareMethod.Binary)
+                    If b < 1 Then b = RichTextBox1.TextLength + 1
                     c = Mid(RichTextBox1.Text, x + 2, b - x - 2)
                     ' Only the digits 0-9 in the message are kept. "pick 42!" gives 42, and "1 or
                     ' 2" gives 12. A message with no digits gives 0, which the range check below
@@ -195,7 +197,8 @@ Partial Public Class Form1
                 r &= Mid(word, k, 1)
             End If
         Next
-        If r = "" Then
+        ' More than 9 digits can overflow an Integer; such a number is no pick.
+        If r = "" Or Len(r) > 9 Then
 
             Return 0
         Else

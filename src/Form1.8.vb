@@ -70,6 +70,8 @@ Partial Public Class Form1
                 'Grab the avie name into Avie
                 AvieName = Mid(RichTextBox1.Text, StartNumber + 9, LastNumber - StartNumber - 9)
                 StartNumber = InStr(LastNumber, RichTextBox1.Text, vbLf)
+                ' The last line may have no line feed after it; it then runs to the end of the text.
+                If StartNumber < 1 Then StartNumber = RichTextBox1.TextLength + 1
                 'Grab the Answer
                 Answer = Mid(RichTextBox1.Text, LastNumber + 2, StartNumber - LastNumber - 2)
                 'First 4 parts are for SINGLE players not MULTI
@@ -440,7 +442,8 @@ Partial Public Class Form1
 
             letters = letters + 1
         End While
-        If newword = "" Then
+        ' More than 9 digits can overflow an Integer; such a number is no vote.
+        If newword = "" Or Len(newword) > 9 Then
             Return (0)
         Else
             Return (newword)
@@ -509,7 +512,7 @@ Partial Public Class Form1
             RichTextBox1.Text = DapiGetText(New String(Chr(0), 32678), Len(New String(Chr(0), 32678)), 1500)
             If RichTextBox1.TextLength < 5 Then
                 If MsgBox("DapiTimeOut - No Text Grabbed, Do you want to Try Again ?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                    GetAnswers()
+                    GetVotes()
                 End If
             Else
                 TextBox1.Text = RoundNumber
@@ -544,6 +547,7 @@ Partial Public Class Form1
                         'Grab the avie name into Avie
                         AvieName = Mid(RichTextBox1.Text, StartNumber + 9, LastNumber - StartNumber - 9)
                         StartNumber = InStr(LastNumber, RichTextBox1.Text, vbLf)
+                        If StartNumber < 1 Then StartNumber = RichTextBox1.TextLength + 1
                         'Grab the Answer
                         Vote = RemoveLetters(Mid(RichTextBox1.Text, LastNumber + 2, StartNumber - LastNumber - 2))
 

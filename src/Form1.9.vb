@@ -92,7 +92,7 @@ Partial Public Class Form1
         SaveVotePattern()
         ' Counts runs of equal answer numbers. For example, a sorted AvieVote of [3,3,1,0] gives
         ' Vote [3,1] and VoteTimes [2,1].
-        While i < AvieVote.Length
+        While i < AvieVote.Length - 1
 
             If Not AvieVote.GetValue(i) = 0 Then
                 If AvieVote.GetValue(i) = AvieVote.GetValue(i + 1) Then

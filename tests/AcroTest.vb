@@ -15,6 +15,8 @@ Public MustInherit Class AcroTest
     ''' <summary>The text of each message box, in order; each one is answered with Reply.</summary>
     Protected ReadOnly Boxes As New List(Of String)
     Protected Reply As String = "OK"
+    ''' <summary>Run as each message box is answered, before its button is pressed.</summary>
+    Protected Answering As Action
     ''' <summary>The path that a file dialog is given before it is confirmed.</summary>
     Protected DialogFile As String
     ''' <summary>The delay that Form1_Load left, before the test set its first entry.</summary>
@@ -71,6 +73,7 @@ Public MustInherit Class AcroTest
             If box.GetType().Name = "MessageBoxForm" Then
                 Answered.Add(box)
                 Boxes.Add(CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)))
+                Answering?.Invoke()
                 Press(box, Reply)
             ElseIf box.GetType().Name = "DialogForm" Then
                 Answered.Add(box)

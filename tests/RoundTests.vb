@@ -47,6 +47,14 @@ Public Class RoundTests
     End Sub
 
     <Fact>
+    Public Sub GetAnswersReadsALastWhisperWithNoLineFeedAfterIt()
+        StartRound("AB")
+        File.AppendAllText("vzchat.txt", "ESP from Ann: Ant Bee")
+        Form.Button_GetAnswers.PerformClick()
+        Assert.Equal({"Ant Bee"}, Listed())
+    End Sub
+
+    <Fact>
     Public Sub DeleteAnswerTellsItsAuthor()
         StartRound("AB")
         Whisper("Ann: Apple Bear", "Bob: Arm Box")
@@ -106,6 +114,13 @@ Public Class RoundTests
         Assert.Equal("Ann - 2", Form.RichTextBox3.Text.Trim())
         Assert.Equal(1, Count("ESP to Bob: Error You can not vote for yourself"))
         Assert.Equal("Votes in - 1 / 3", Form.LabelAcrosIn.Text)
+        ' No text grabbed: trying again grabs the votes, the last with no line feed after it.
+        File.WriteAllText("vzchat.txt", "")
+        Reply = "Yes"
+        Answering = Sub() File.AppendAllText("vzchat.txt", "ESP from Bob: 1")
+        Form.Button_GetVotes.PerformClick()
+        Assert.Equal({"DapiTimeOut - No Text Grabbed, Do you want to Try Again ?"}, Boxes)
+        Assert.Equal("Votes in - 2 / 3", Form.LabelAcrosIn.Text)
     End Sub
 
     <Fact>
@@ -144,6 +159,19 @@ Public Class RoundTests
         Assert.NotEqual("AB", Form.CB_Question.Text)
         Assert.True(Form.Button_NextRound.Enabled)
     End Sub
+    <Fact>
+    Public Sub ScoringCountsAVoteInEverySlot()
+        ToVote("AB", "Ann: Ant Bee", "Bob: Arm Box")
+        For voter As Integer = 0 To Form1.AvieVote.Length - 1
+            Form1.AvieNameVote(voter) = "P" & voter
+            Form1.AvieVote(voter) = 1 + voter Mod 2
+        Next
+        Form.CB_Votes.Checked = False
+        ToScore()
+        Said("Host: Ant Bee, by 'Ann' Got 251 Votes, But they did not vote so gets '0' points",
+             "Host: Arm Box, by 'Bob' Got 250 Votes, But they did not vote so gets '0' points")
+    End Sub
+
     <Theory>
     <InlineData("RB_1st", "Only your 1st answer counts", "Ant Bee", "Your Acro of ''Ant Bee'' Has Been Accepted")>
     <InlineData("RB_Last", "Only your Last answer counts", "Arm Box", "Your Acro of ''Ant Bee'' Has Been Accepted|Your Acro of ''Ant Bee!'' Has Been Corrected|Your Change of Acro ''Arm Box'' Has Been Accepted")>

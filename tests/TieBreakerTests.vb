@@ -65,6 +65,10 @@ Public Class TieBreakerTests
         Assert.True(Form.Button_StartTie.Enabled)
         Assert.True(Form.CheckedListBox1.Enabled)
         Assert.False(Form.Button_GetNumbers.Enabled)
+        Form.Button_StartTie.PerformClick()
+        File.AppendAllText("vzchat.txt", "ESP from Ann: 42")
+        Form.Button_GetNumbers.PerformClick()
+        Assert.Equal({"Ann - 42"}, Form.RTB_TieBreaker.Lines.Where(Function(l) l <> ""))
         Form.Button_ExitTie.PerformClick()
         Assert.False(Form.GB_TieBreaker.Enabled)
     End Sub
