@@ -1,11 +1,6 @@
-Imports System.Drawing.Color
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-#Region " Windows Form Designer generated code "
-
-
-#End Region
     Private o As Date
     Private r As Date
     Private al As Date

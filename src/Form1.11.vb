@@ -1,12 +1,5 @@
 Option Strict Off
 
-Imports System.Xml.XPath
-Imports System.Xml.Serialization
-
-Imports System.Runtime.Serialization.Formatters.Binary
-Imports System.Runtime.Remoting
-Imports System.Runtime.Remoting.Messaging
-
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 

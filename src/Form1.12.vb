@@ -208,7 +208,6 @@ Partial Public Class Form1
 
     Private Sub Button_PickNumber_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_PickNumber.Click
         Dim b, x, k, c As Integer
-        Dim d As String
         Dim e1 As TimeSpan
         ' Collects the latest picks before the host number is announced.
         Button_GetNumbers.PerformClick()

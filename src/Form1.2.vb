@@ -1,4 +1,3 @@
-Imports System.Threading
 Imports System.ComponentModel
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form

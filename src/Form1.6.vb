@@ -1,12 +1,3 @@
-#Region " Namespaces "
-
-Imports System.Threading.Thread
-Imports Microsoft.Win32
-
-Imports System.Security.Cryptography.SHA512Managed
-
-#End Region
-
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 

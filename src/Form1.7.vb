@@ -3,14 +3,9 @@ Partial Public Class Form1
 
     Dim Start As Date
     Dim Starttime As Date
-    Dim Stop1 As Date
-    Dim Starttime2 As Date
     Dim InRound As Date
-    Dim SpeakingTime As Date
     Dim PauseTime As Date
-    Dim Stop2 As Date
     Dim Stop3 As Date
-    Dim Stop4 As Date
 
 
 #Region "PointsSubs"

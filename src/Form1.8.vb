@@ -1,5 +1,3 @@
-Imports IMServer
-Imports System.Runtime.InteropServices
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 

@@ -10,8 +10,6 @@ Partial Public Class Form1
     Private ak As Date
     Private an As Date
 
-#Region " Windows Form Designer generated code "
-#End Region
     ''' <summary>
     ''' Reads out every player who has an answer but no recorded vote. The form stays disabled until
     ''' the list is finished.
