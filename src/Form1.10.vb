@@ -1,9 +1,9 @@
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private o As Date
-    Private r As Date
-    Private al As Date
+    Private recoverStart As Date
+    Private numbersStart As Date
+    Private recoverNow As Date
     ''' <summary>
     ''' Writes the game state, then the settings, to AcroBackUp.hbf in a fixed order.
     ''' Button_Recover_Click reads the state back by position and by the marker lines, so the order
@@ -177,13 +177,13 @@ Partial Public Class Form1
             ' The form stays disabled for the whole recovery. Both branches reach the re-enable at
             ' the end.
             Me.Enabled = False
-            o = Now
+            recoverStart = Now
             DapiSpeak("Attempting to Recover", 10000)
-            al = Now
+            recoverNow = Now
             ' This loop spins until interval milliseconds have passed since the speech started,
             ' blocking the UI thread. A zero or negative interval falls straight through.
-            While al.Subtract(o).TotalMilliseconds < interval
-                al = Now
+            While recoverNow.Subtract(recoverStart).TotalMilliseconds < interval
+                recoverNow = Now
             End While
             If System.IO.File.Exists(recoverpath + "\ACROpoints.hps") = True Then loadpointsfile(recoverpath + "\ACROpoints.hps")
             ' Disabled here so that only the final stage branch turns it back on.
@@ -310,11 +310,11 @@ Partial Public Class Form1
                 Button_GetAnswers.Enabled = True
                 Button_SayQuestion.Enabled = True
                 TextBox1.Text = RoundNumber
-                o = Now
+                recoverStart = Now
                 DapiSpeak("Starting Round No." & TextBox1.Text, 10000)
-                al = Now
-                While al.Subtract(o).TotalMilliseconds < interval
-                    al = Now
+                recoverNow = Now
+                While recoverNow.Subtract(recoverStart).TotalMilliseconds < interval
+                    recoverNow = Now
                 End While
             ElseIf GameStage = 2 Then
                 Button_ListAnswers.Enabled = True
@@ -322,11 +322,11 @@ Partial Public Class Form1
                 Button_NextRound.Enabled = True
             End If
             If PointsView = 1 Then Group_regular.Text = "Points - Round " & RoundNumber.ToString
-            o = Now
+            recoverStart = Now
             DapiSpeak("Recovery Complete", 10000)
-            al = Now
-            While al.Subtract(o).TotalMilliseconds < interval
-                al = Now
+            recoverNow = Now
+            While recoverNow.Subtract(recoverStart).TotalMilliseconds < interval
+                recoverNow = Now
             End While
         Else : MsgBox("Error - No Recover File Found")
         End If

@@ -3,9 +3,9 @@ Option Strict Off
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private p As Date
-    Private am As Date
-    Private q As Date
+    Private voteReminderStart As Date
+    Private voteReminderNow As Date
+    Private tieStart As Date
 
     Private Function GenerateLetters()
         'Generates an array of the letters, Adds the array numbers when the Button is clicked, can use up to 1000 but Substantial slowing takes effect after about 100 quite fast up to about 20
@@ -193,17 +193,17 @@ Partial Public Class Form1
                 ' from XTemp + 1, so each player is reminded once. The host's own entry is never
                 ' reminded.
                 If Array.IndexOf(AvieNameVote, Avie.GetValue(XTemp)) = -1 And Avie.GetValue(XTemp) <> "Hosts Answer" And Array.IndexOf(Avie, Avie.GetValue(XTemp), XTemp + 1) = -1 Then
-                    p = Now
+                    voteReminderStart = Now
                     If CB_NoVoteScore.Checked = False Then
                         DapiESP(Avie.GetValue(XTemp), "Please send in your vote", 10000)
                     Else
                         DapiESP(Avie.GetValue(XTemp), "Please send in your vote, You can not score unless you vote", 10000)
                     End If
-                    am = Now
+                    voteReminderNow = Now
                     ' Spins until interval milliseconds have passed since the message, spacing the
                     ' messages out. The form stays disabled meanwhile.
-                    Do Until am.Subtract(p).TotalMilliseconds >= interval
-                        am = Now
+                    Do Until voteReminderNow.Subtract(voteReminderStart).TotalMilliseconds >= interval
+                        voteReminderNow = Now
                     Loop
                     Found = 1
                 End If
@@ -404,13 +404,13 @@ Partial Public Class Form1
         Array.Clear(RoundNames, 0, RoundNames.Length)
         Array.Clear(RoundPick, 0, RoundPick.Length)
         RTB_TieBreaker.Clear()
-        q = Now
+        tieStart = Now
         DapiSpeak("Starting New TieBreaker", 5000)
-        an = Now
+        tieNow = Now
         ' Waits interval milliseconds after the announcement before going on, blocking the form
         ' meanwhile.
-        Do Until an.Subtract(q).TotalMilliseconds >= interval
-            an = Now
+        Do Until tieNow.Subtract(tieStart).TotalMilliseconds >= interval
+            tieNow = Now
         Loop
         Button_GetNumbers.Enabled = True
         GB_TieBreaker.Enabled = True
@@ -420,11 +420,11 @@ Partial Public Class Form1
         ' disabled.
         CheckedListBox1.Enabled = False
         WhoCan(1)
-        q = Now
+        tieStart = Now
         DapiSpeak("Please ESP " & hostname & " a Number from 1 to 100 now", 5000)
-        an = Now
-        Do Until an.Subtract(q).TotalMilliseconds >= interval
-            an = Now
+        tieNow = Now
+        Do Until tieNow.Subtract(tieStart).TotalMilliseconds >= interval
+            tieNow = Now
         Loop
     End Sub
 End Class

@@ -4,20 +4,20 @@ Partial Public Class Form1
     ''' <summary>
     ''' Start and end timestamps for the waits between messages.
     ''' </summary>
-    Dim a As Date
-    Dim s As Date
-    Dim t As Date
-    Dim u As Date
-    Dim v As Date
-    Dim w As Date
-    Dim x As Date
-    Dim ao As Date
-    Dim ap As Date
-    Dim aq As Date
-    Dim ar As Date
-    Dim at As Date
-    Dim au As Date
-    Dim av As Date
+    Dim announceStart As Date
+    Dim pickStart As Date
+    Dim whoCanStart As Date
+    Dim needsStart As Date
+    Dim reminderStart As Date
+    Dim autoFillStart As Date
+    Dim dpListStart As Date
+    Dim numbersNow As Date
+    Dim pickNow As Date
+    Dim whoCanNow As Date
+    Dim needsNow As Date
+    Dim reminderNow As Date
+    Dim autoFillNow As Date
+    Dim dpListNow As Date
 
     Private Sub Button_GetNumbers_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_GetNumbers.Click
         ''Reads in 1 line of Requested Numbers
@@ -115,7 +115,7 @@ Partial Public Class Form1
                         If x > -1 Then
                             'I already have a name do we allow a change in pick?
                             If GetTextPick.GetValue(b) <> RoundPick.GetValue(x) Then
-                                r = Now   ''Start Timer, use the 5000 speak command to time how long it takes to say
+                                numbersStart = Now   ''Start Timer, use the 5000 speak command to time how long it takes to say
                                 ' Picks must be unique across RoundPick. A changed pick that
                                 ' someone else holds is refused, and the player keeps their old
                                 ' number.
@@ -127,19 +127,19 @@ Partial Public Class Form1
                                     RoundPick.SetValue(GetTextPick.GetValue(b), x)
                                     DapiESP(d, "Your Pick has been change to " + RichTextBox1.Text, 5000)
                                 End If
-                                ao = Now        ''end timer and wait
+                                numbersNow = Now        ''end timer and wait
 
-                                f = ao.Subtract(r)
+                                f = numbersNow.Subtract(numbersStart)
                                 While f.TotalMilliseconds < interval
-                                    ao = Now
-                                    f = ao.Subtract(r)
+                                    numbersNow = Now
+                                    f = numbersNow.Subtract(numbersStart)
                                 End While
 
                             End If '' if pick are the same do nothing
                         Else
                             'No entry filled yet and put entry to array
 
-                            r = Now
+                            numbersStart = Now
                             If Array.IndexOf(RoundPick, GetTextPick.GetValue(b)) > -1 Then
                                 ''pick already used
                                 DapiESP(d, "Your Pick of " + RichTextBox1.Text + " Has Already been sent in, Please pick again", 5000)
@@ -152,11 +152,11 @@ Partial Public Class Form1
                                 DapiESP(d, "Your Pick of " + RichTextBox1.Text + " Has been Accepted", 5000)
 
                             End If
-                            ao = Now         ''End Timer and wait
-                            f = ao.Subtract(r)
+                            numbersNow = Now         ''End Timer and wait
+                            f = numbersNow.Subtract(numbersStart)
                             While f.TotalMilliseconds < interval
-                                ao = Now
-                                f = ao.Subtract(r)
+                                numbersNow = Now
+                                f = numbersNow.Subtract(numbersStart)
                             End While
 
                         End If
@@ -220,13 +220,13 @@ Partial Public Class Form1
         ' Random.Next excludes its upper bound, so this yields 1 to 100.
         x = r.Next(1, 101)
         TB_Temp.Text = x
-        s = Now
+        pickStart = Now
         DapiSpeak("The Host picks " + TB_Temp.Text, 5000)
-        ap = Now
-        e1 = ap.Subtract(s)
+        pickNow = Now
+        e1 = pickNow.Subtract(pickStart)
         While e1.TotalMilliseconds < interval
-            ap = Now
-            e1 = ap.Subtract(s)
+            pickNow = Now
+            e1 = pickNow.Subtract(pickStart)
         End While
         b = 0
         Do While b < RoundNames.Length
@@ -253,7 +253,7 @@ Partial Public Class Form1
                 x = Array.IndexOf(RoundNames, GetText.GetValue(b))
                 TB_Temp.Text = RoundPick.GetValue(x)
                 RichTextBox1.Text = GetTextPick.GetValue(b)
-                s = Now
+                pickStart = Now
 
                 ' A distance of 0 means the guess equals the host's number.
                 If GetTextPick.GetValue(b) = 0 Then
@@ -262,23 +262,23 @@ Partial Public Class Form1
                 Else
                     DapiSpeak(GetText.GetValue(b) + " Was '" + RichTextBox1.Text + "' Away, with a guess of " + TB_Temp.Text, 5000)
                 End If
-                ap = Now
-                e1 = ap.Subtract(s)
+                pickNow = Now
+                e1 = pickNow.Subtract(pickStart)
                 While e1.TotalMilliseconds < interval
-                    ap = Now
-                    e1 = ap.Subtract(s)
+                    pickNow = Now
+                    e1 = pickNow.Subtract(pickStart)
                 End While
 
             End If
             b += 1
         Loop
-        s = Now
+        pickStart = Now
         DapiSpeak(" ++ End of List ++ ", 5000)
-        ap = Now
-        e1 = ap.Subtract(s)
+        pickNow = Now
+        e1 = pickNow.Subtract(pickStart)
         While e1.TotalMilliseconds < interval
-            ap = Now
-            e1 = ap.Subtract(s)
+            pickNow = Now
+            e1 = pickNow.Subtract(pickStart)
         End While
         GB_TieBreaker.Enabled = True
 
@@ -306,47 +306,47 @@ Partial Public Class Form1
         Dim f As TimeSpan
         GB_TieBreaker.Enabled = False
         If CheckedListBox1.CheckedItems.Count > 0 Then
-            t = Now
+            whoCanStart = Now
             DapiSpeak("Only The Following People May Answer", 5000)
-            aq = Now
-            f = aq.Subtract(t)
+            whoCanNow = Now
+            f = whoCanNow.Subtract(whoCanStart)
             While f.TotalMilliseconds < interval
-                aq = Now
-                f = aq.Subtract(t)
+                whoCanNow = Now
+                f = whoCanNow.Subtract(whoCanStart)
             End While
 
 
             While x < CheckedListBox1.Items.Count ''seccond check
                 If CheckedListBox1.GetItemCheckState(x) = CheckState.Checked Then
-                    t = Now
+                    whoCanStart = Now
                     DapiSpeak(ReturnAvieName(CheckedListBox1.Items.Item(x)), 5000)
-                    aq = Now
-                    f = aq.Subtract(t)
+                    whoCanNow = Now
+                    f = whoCanNow.Subtract(whoCanStart)
                     While f.TotalMilliseconds < interval
-                        aq = Now
-                        f = aq.Subtract(t)
+                        whoCanNow = Now
+                        f = whoCanNow.Subtract(whoCanStart)
                     End While
                 End If
                 x += 1
             End While
-            t = Now
+            whoCanStart = Now
             ' The wait below runs even when the closing line is not spoken.
             If EndList = 0 Then DapiSpeak(" ++ End Of List ++ ", 5000)
-            aq = Now
-            f = aq.Subtract(t)
+            whoCanNow = Now
+            f = whoCanNow.Subtract(whoCanStart)
             While f.TotalMilliseconds < interval
-                aq = Now
-                f = aq.Subtract(t)
+                whoCanNow = Now
+                f = whoCanNow.Subtract(whoCanStart)
             End While
 
         Else
-            t = Now
+            whoCanStart = Now
             DapiSpeak("Everyone May Answer", 5000)
-            aq = Now
-            f = aq.Subtract(t)
+            whoCanNow = Now
+            f = whoCanNow.Subtract(whoCanStart)
             While f.TotalMilliseconds < interval
-                aq = Now
-                f = aq.Subtract(t)
+                whoCanNow = Now
+                f = whoCanNow.Subtract(whoCanStart)
             End While
 
         End If
@@ -360,13 +360,13 @@ Partial Public Class Form1
         GB_TieBreaker.Enabled = False
         ' Only checked players are listed. With nothing checked, there is no one to list.
         If CheckedListBox1.CheckedItems.Count > 0 Then
-            u = Now
+            needsStart = Now
             DapiSpeak("Checking Who Still needs to Send in a Number", 5000)
-            ar = Now
-            f = ar.Subtract(u)
+            needsNow = Now
+            f = needsNow.Subtract(needsStart)
             While f.TotalMilliseconds < interval
-                ar = Now
-                f = ar.Subtract(u)
+                needsNow = Now
+                f = needsNow.Subtract(needsStart)
             End While
 
             While x < CheckedListBox1.Items.Count ''seccond check+
@@ -375,30 +375,30 @@ Partial Public Class Form1
                         ' y records that at least one name was spoken, which selects the closing
                         ' line.
                         y = 1
-                        u = Now
+                        needsStart = Now
                         DapiSpeak(ReturnAvieName(CheckedListBox1.Items.Item(x)), 5000)
-                        ar = Now
-                        f = ar.Subtract(u)
+                        needsNow = Now
+                        f = needsNow.Subtract(needsStart)
                         While f.TotalMilliseconds < interval
-                            ar = Now
-                            f = ar.Subtract(u)
+                            needsNow = Now
+                            f = needsNow.Subtract(needsStart)
                         End While
 
                     End If
                 End If
                 x += 1
             End While
-            u = Now
+            needsStart = Now
             If y > 0 Then
                 DapiSpeak(" ++ End Of List ++ ", 5000)
             Else
                 DapiSpeak("Everyone has Sent in a Number", 5000)
             End If
-            ar = Now
-            f = ar.Subtract(u)
+            needsNow = Now
+            f = needsNow.Subtract(needsStart)
             While f.TotalMilliseconds < interval
-                ar = Now
-                f = ar.Subtract(u)
+                needsNow = Now
+                f = needsNow.Subtract(needsStart)
             End While
 
         Else
@@ -441,13 +441,13 @@ Partial Public Class Form1
 
                     If Array.IndexOf(RoundNames, ReturnAvieName(CheckedListBox1.Items.Item(x))) = -1 Then
                         y = 1
-                        v = Now
+                        reminderStart = Now
                         DapiESP(ReturnAvieName(CheckedListBox1.Items.Item(x)), "TieBreaker - Please ESP me a Number between 1 & 100", 5000)
-                        at = Now
-                        f = at.Subtract(v)
+                        reminderNow = Now
+                        f = reminderNow.Subtract(reminderStart)
                         While f.TotalMilliseconds < interval
-                            at = Now
-                            f = at.Subtract(v)
+                            reminderNow = Now
+                            f = reminderNow.Subtract(reminderStart)
                         End While
 
                     End If
@@ -484,43 +484,43 @@ Partial Public Class Form1
         Button_GetNumbers.PerformClick()
         GB_TieBreaker.Enabled = False
         If CheckedListBox1.CheckedItems.Count > 0 Then
-            w = Now
+            autoFillStart = Now
             DapiSpeak("Checking Who Hasn't Sent in a Number & AutoGenerating", 5000)
-            au = Now
-            f = au.Subtract(w)
+            autoFillNow = Now
+            f = autoFillNow.Subtract(autoFillStart)
             While f.TotalMilliseconds < interval
-                au = Now
-                f = au.Subtract(w)
+                autoFillNow = Now
+                f = autoFillNow.Subtract(autoFillStart)
             End While
             While x < CheckedListBox1.Items.Count ''seccond check
                 If CheckedListBox1.GetItemCheckState(x) = CheckState.Checked Then
                     Avie = ReturnAvieName(CheckedListBox1.Items.Item(x))
                     If Array.IndexOf(RoundNames, Avie) = -1 Then
                         y = 1
-                        w = Now
+                        autoFillStart = Now
                         AutoGenPic(Avie)
                         DapiSpeak(Avie + " Has not answered and a Number has been randomly picked for them", 5000)
-                        au = Now
-                        f = au.Subtract(w)
+                        autoFillNow = Now
+                        f = autoFillNow.Subtract(autoFillStart)
                         While f.TotalMilliseconds < interval
-                            au = Now
-                            f = au.Subtract(w)
+                            autoFillNow = Now
+                            f = autoFillNow.Subtract(autoFillStart)
                         End While
                     End If
                 End If
                 x += 1
             End While
-            w = Now
+            autoFillStart = Now
             If y > 0 Then
                 DapiSpeak(" ++ End Of List ++ ", 5000)
             Else
                 DapiSpeak("Everyone has Already Sent in a Number", 5000)
             End If
-            au = Now
-            f = au.Subtract(w)
+            autoFillNow = Now
+            f = autoFillNow.Subtract(autoFillStart)
             While f.TotalMilliseconds < interval
-                au = Now
-                f = au.Subtract(w)
+                autoFillNow = Now
+                f = autoFillNow.Subtract(autoFillStart)
             End While
         Else
             MsgBox("No Selected Avatars - Everyone can answer")
@@ -583,15 +583,14 @@ Partial Public Class Form1
             y = 0
             Do While y < AlreadyWon.Length
                 If AlreadyWon.GetValue(y) <> Nothing Then
-                    ' x here is the form's Date field, because this method declares no local x.
-                    x = Now
+                    dpListStart = Now
                     name = AlreadyWon.GetValue(y).ToString
                     DapiSpeak(name, 5000)
-                    av = Now
-                    f = av.Subtract(x)
+                    dpListNow = Now
+                    f = dpListNow.Subtract(dpListStart)
                     While f.TotalMilliseconds < interval
-                        av = Now
-                        f = av.Subtract(x)
+                        dpListNow = Now
+                        f = dpListNow.Subtract(dpListStart)
                     End While
 
                 End If

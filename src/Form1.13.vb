@@ -2,8 +2,8 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
 
-    Private y As Date
-    Private aw As Date
+    Private topListStart As Date
+    Private topListNow As Date
 
     Private Sub MI_ListTopPlayers_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MI_ListTopPlayers.Click
         Dim s As Integer
@@ -12,7 +12,7 @@ Partial Public Class Form1
         Dim textspeak As String
         Dim elapsedTime As TimeSpan
 
-        y = Now()
+        topListStart = Now()
         ' The disabled points button marks the ranking: day reads list 1, month list 2, otherwise
         ' list 0 for the round.
         If Not (Button_pointsday.Enabled) Then
@@ -33,13 +33,13 @@ Partial Public Class Form1
                 DapiSpeak(textspeak, 5000)
             End If
         End If
-        aw = Now()
-        elapsedTime = aw.Subtract(y)
+        topListNow = Now()
+        elapsedTime = topListNow.Subtract(topListStart)
         ' y is taken before speaking, so the interval counts from the start of the line and
         ' includes speech time.
         While elapsedTime.TotalMilliseconds < interval
-            aw = Now()
-            elapsedTime = aw.Subtract(y)
+            topListNow = Now()
+            elapsedTime = topListNow.Subtract(topListStart)
         End While
         s = 0
         t = 0
@@ -48,14 +48,14 @@ Partial Public Class Form1
         While s < NUD_ListTopPlayers.Value And t < TBArray(x).Length()
             ' Empty slots are skipped and do not count toward the limit.
             If Not (TBArray(x).GetValue(t) = Nothing) Then
-                y = Now()
+                topListStart = Now()
                 textspeak = TBArray(x).GetValue(t).ToString + " - " + TBArray2(x).GetValue(t).ToString
                 DapiSpeak(textspeak, 5000)
-                aw = Now()
-                elapsedTime = aw.Subtract(y)
+                topListNow = Now()
+                elapsedTime = topListNow.Subtract(topListStart)
                 While elapsedTime.TotalMilliseconds < interval
-                    aw = Now()
-                    elapsedTime = aw.Subtract(y)
+                    topListNow = Now()
+                    elapsedTime = topListNow.Subtract(topListStart)
                 End While
                 s = s + 1
             End If

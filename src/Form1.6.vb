@@ -123,8 +123,8 @@ Partial Public Class Form1
     ''' that avatar with them. The change is announced in chat and the tables are re-sorted.
     ''' </summary>
     Private Function Manual_add_round()
-        Dim Sidneyvar2 As String
-        Dim rallania_add As String
+        Dim oldPoints As String
+        Dim newPoints As String
         If tb_pointsmanual.Text = "" Then
             MsgBox("No Avatar Selected")
         Else
@@ -139,9 +139,9 @@ Partial Public Class Form1
                 ' The spinner value is added to the stored points: 12 stored plus 5 gives 17.
                 ' ChangeRoundScore replaces the value instead.
                 myvalue = myvalue + mystore
-                rallania_add = CStr(myvalue)
-                Sidneyvar2 = CStr(mystore)
-                DapiSpeak("This Rounds Points for " & tb_pointsmanual.Text & " have been Changed from " & Sidneyvar2 & " to " & rallania_add, 10000)
+                newPoints = CStr(myvalue)
+                oldPoints = CStr(mystore)
+                DapiSpeak("This Rounds Points for " & tb_pointsmanual.Text & " have been Changed from " & oldPoints & " to " & newPoints, 10000)
                 myarround2.SetValue(myvalue, avatarIndex)
             Else
 
@@ -151,8 +151,8 @@ Partial Public Class Form1
                 myarround.SetValue(tb_pointsmanual.Text, avatarIndex)
                 Dim myvalue As Integer = Convert.ToInt32(NUD_manualadd.Value)
                 myarround2.SetValue(myvalue, avatarIndex)
-                rallania_add = CStr(myvalue)
-                DapiSpeak(tb_pointsmanual.Text & " Has been added to this round with " & rallania_add & " Points", 10000)
+                newPoints = CStr(myvalue)
+                DapiSpeak(tb_pointsmanual.Text & " Has been added to this round with " & newPoints & " Points", 10000)
             End If
             ' Must stay last, because ReSort_Points clears tb_pointsmanual and the announcements
             ' above still read it.
@@ -161,8 +161,8 @@ Partial Public Class Form1
     End Function
 
     Private Function Manual_add_score_day()
-        Dim Sidneyvar2 As String
-        Dim rallania_add As String
+        Dim oldPoints As String
+        Dim newPoints As String
         If tb_pointsmanual.Text = "" Then
             MsgBox("No Avatar Selected")
         Else
@@ -171,9 +171,9 @@ Partial Public Class Form1
                 Dim myvalue As Integer = Convert.ToInt32(NUD_manualadd.Value)
                 Dim mystore As Integer = CInt(myarrday2.GetValue(avatarIndex))
                 myvalue = myvalue + mystore
-                rallania_add = CStr(myvalue)
-                Sidneyvar2 = CStr(mystore)
-                DapiSpeak("Todays Points for " & tb_pointsmanual.Text & " have been Changed from " & Sidneyvar2 & " to " & rallania_add, 10000)
+                newPoints = CStr(myvalue)
+                oldPoints = CStr(mystore)
+                DapiSpeak("Todays Points for " & tb_pointsmanual.Text & " have been Changed from " & oldPoints & " to " & newPoints, 10000)
                 myarrday2.SetValue(myvalue, avatarIndex)
             Else
 
@@ -181,16 +181,16 @@ Partial Public Class Form1
                 myarrday.SetValue(tb_pointsmanual.Text, avatarIndex)
                 Dim myvalue As Integer = Convert.ToInt32(NUD_manualadd.Value)
                 myarrday2.SetValue(myvalue, avatarIndex)
-                rallania_add = CStr(myvalue)
-                DapiSpeak(tb_pointsmanual.Text & " Has been added to Today with " & rallania_add & " Points", 10000)
+                newPoints = CStr(myvalue)
+                DapiSpeak(tb_pointsmanual.Text & " Has been added to Today with " & newPoints & " Points", 10000)
             End If
             ReSort_Points()
         End If
     End Function
 
     Private Function Manual_add_month()
-        Dim Sidneyvar2 As String
-        Dim rallania_add As String
+        Dim oldPoints As String
+        Dim newPoints As String
         If tb_pointsmanual.Text = "" Then
             MsgBox("No Avatar Selected")
         Else
@@ -199,9 +199,9 @@ Partial Public Class Form1
                 Dim myvalue As Integer = Convert.ToInt32(NUD_manualadd.Value)
                 Dim mystore As Integer = CInt(myarrmonth2.GetValue(avatarIndex))
                 myvalue = myvalue + mystore
-                rallania_add = CStr(myvalue)
-                Sidneyvar2 = CStr(mystore)
-                DapiSpeak("The Monthly Points for " & tb_pointsmanual.Text & " have been Changed from " & Sidneyvar2 & " to " & rallania_add, 10000)
+                newPoints = CStr(myvalue)
+                oldPoints = CStr(mystore)
+                DapiSpeak("The Monthly Points for " & tb_pointsmanual.Text & " have been Changed from " & oldPoints & " to " & newPoints, 10000)
                 myarrmonth2.SetValue(myvalue, avatarIndex)
             Else
 
@@ -209,8 +209,8 @@ Partial Public Class Form1
                 myarrmonth.SetValue(tb_pointsmanual.Text, avatarIndex)
                 Dim myvalue As Integer = Convert.ToInt32(NUD_manualadd.Value)
                 myarrmonth2.SetValue(myvalue, avatarIndex)
-                rallania_add = CStr(myvalue)
-                DapiSpeak(tb_pointsmanual.Text & " Has been added to The Monthly Score with " & rallania_add & " Points", 10000)
+                newPoints = CStr(myvalue)
+                DapiSpeak(tb_pointsmanual.Text & " Has been added to The Monthly Score with " & newPoints & " Points", 10000)
             End If
             ReSort_Points()
         End If
@@ -236,8 +236,8 @@ Partial Public Class Form1
     ''' Sets the chosen avatar's round points to the spinner value, replacing rather than adding.
     ''' </summary>
     Private Function ChangeRoundScore()
-        Dim Sidneyvar2 As String
-        Dim rallania_add As String
+        Dim oldPoints As String
+        Dim newPoints As String
         Dim strName As String = CB_Pointsround.Text
         ' Names not found in the round array are not added, but ReSort_Points still re-sorts and
         ' saves.
@@ -246,9 +246,9 @@ Partial Public Class Form1
             If avatarIndex > -1 Then
 
                 Dim myvalue As Integer = Convert.ToInt32(NUD_pointschange.Value)
-                rallania_add = CStr(myvalue)
-                Sidneyvar2 = CStr(myarround2.GetValue(avatarIndex))
-                DapiSpeak("This Rounds Points for " & strName & " have been Changed from " & Sidneyvar2 & " to " & rallania_add, 10000)
+                newPoints = CStr(myvalue)
+                oldPoints = CStr(myarround2.GetValue(avatarIndex))
+                DapiSpeak("This Rounds Points for " & strName & " have been Changed from " & oldPoints & " to " & newPoints, 10000)
                 myarround2.SetValue(myvalue, avatarIndex)
             End If
             ReSort_Points()
@@ -256,16 +256,16 @@ Partial Public Class Form1
     End Function
 
     Private Function ChangeDayScore()
-        Dim Sidneyvar2 As String
-        Dim rallania_add As String
+        Dim oldPoints As String
+        Dim newPoints As String
         Dim strName As String = CB_Pointsday.Text
         If Not CB_Pointsday.Text = "Pick Avatar" Then
             Dim avatarIndex As Integer = Array.IndexOf(myarrday, strName)
             If avatarIndex > -1 Then
                 Dim myvalue As Integer = Convert.ToInt32(NUD_pointschange.Value)
-                rallania_add = CStr(myvalue)
-                Sidneyvar2 = CStr(myarrday2.GetValue(avatarIndex))
-                DapiSpeak("Todays Points for " & strName & " have been Changed from " & Sidneyvar2 & " to " & rallania_add, 10000)
+                newPoints = CStr(myvalue)
+                oldPoints = CStr(myarrday2.GetValue(avatarIndex))
+                DapiSpeak("Todays Points for " & strName & " have been Changed from " & oldPoints & " to " & newPoints, 10000)
                 myarrday2.SetValue(myvalue, avatarIndex)
             End If
             ReSort_Points()
@@ -273,16 +273,16 @@ Partial Public Class Form1
     End Function
 
     Private Function ChangeMonthScore()
-        Dim Sidneyvar2 As String
-        Dim rallania_add As String
+        Dim oldPoints As String
+        Dim newPoints As String
         Dim strName As String = CB_Pointsmonth.Text
         If Not CB_Pointsmonth.Text = "Pick Avatar" Then
             Dim avatarIndex As Integer = Array.IndexOf(myarrmonth, strName)
             If avatarIndex > -1 Then
                 Dim myvalue As Integer = Convert.ToInt32(NUD_pointschange.Value)
-                rallania_add = CStr(myvalue)
-                Sidneyvar2 = CStr(myarrmonth2.GetValue(avatarIndex))
-                DapiSpeak("The Monthly Points for " & strName & " have been Changed from " & Sidneyvar2 & " to " & rallania_add, 10000)
+                newPoints = CStr(myvalue)
+                oldPoints = CStr(myarrmonth2.GetValue(avatarIndex))
+                DapiSpeak("The Monthly Points for " & strName & " have been Changed from " & oldPoints & " to " & newPoints, 10000)
                 myarrmonth2.SetValue(myvalue, avatarIndex)
             End If
             ReSort_Points()
@@ -304,40 +304,40 @@ Partial Public Class Form1
     End Sub
 
     Private Sub CB_Pointsround_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CB_Pointsround.SelectedIndexChanged
-        Dim Sidneyvar3 As Integer
+        Dim currentPoints As Integer
         Dim strName As String = CB_Pointsround.Text
         If Not CB_Pointsround.Text = "Pick Avatar" Then
             Dim avatarIndex As Integer = Array.IndexOf(myarround, strName)
             If avatarIndex > -1 Then
-                Sidneyvar3 = CInt(myarround2.GetValue(avatarIndex))
+                currentPoints = CInt(myarround2.GetValue(avatarIndex))
                 ' Preloads the change spinner with the current points so the edit starts from the
                 ' stored value. A value outside the spinner's Minimum and Maximum throws
                 ' ArgumentOutOfRangeException.
-                NUD_pointschange.Value = Sidneyvar3
+                NUD_pointschange.Value = currentPoints
             End If
         End If
     End Sub
 
     Private Sub CB_Pointsday_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CB_Pointsday.SelectedIndexChanged
-        Dim Sidneyvar3 As Integer
+        Dim currentPoints As Integer
         Dim strName As String = CB_Pointsday.Text
         If Not CB_Pointsday.Text = "Pick Avatar" Then
             Dim avatarIndex As Integer = Array.IndexOf(myarrday, strName)
             If avatarIndex > -1 Then
-                Sidneyvar3 = CInt(myarrday2.GetValue(avatarIndex))
-                NUD_pointschange.Value = Sidneyvar3
+                currentPoints = CInt(myarrday2.GetValue(avatarIndex))
+                NUD_pointschange.Value = currentPoints
             End If
         End If
     End Sub
 
     Private Sub CB_Pointsmonth_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CB_Pointsmonth.SelectedIndexChanged
-        Dim Sidneyvar3 As Integer
+        Dim currentPoints As Integer
         Dim strName As String = CB_Pointsmonth.Text
         If Not CB_Pointsmonth.Text = "Pick Avatar" Then
             Dim avatarIndex As Integer = Array.IndexOf(myarrmonth, strName)
             If avatarIndex > -1 Then
-                Sidneyvar3 = CInt(myarrmonth2.GetValue(avatarIndex))
-                NUD_pointschange.Value = Sidneyvar3
+                currentPoints = CInt(myarrmonth2.GetValue(avatarIndex))
+                NUD_pointschange.Value = currentPoints
             End If
         End If
     End Sub
@@ -423,7 +423,7 @@ Partial Public Class Form1
             MsgBox("Error, No Points to Say")
             Exit Function
         End If
-        Dim rallania As Object
+        Dim lineEnd As Object
         roundTimeStart = Now
         TextBox1.Text = RoundNumber
         Dim MyMsg As String = "Points For Round " & TextBox1.Text
@@ -445,8 +445,8 @@ Partial Public Class Form1
         ' negative.
         While notsaid < rtb_pointsround.TextLength
             roundTimeStart = Now
-            rallania = InStr(CInt(notsaid), rtb_pointsround.Text, vbLf)
-            MyMsg = Mid(rtb_pointsround.Text, CInt(notsaid), rallania - notsaid)
+            lineEnd = InStr(CInt(notsaid), rtb_pointsround.Text, vbLf)
+            MyMsg = Mid(rtb_pointsround.Text, CInt(notsaid), lineEnd - notsaid)
             DapiSpeak(MyMsg, 10000)
             roundTimeNow = Now
             elapsed = roundTimeNow.Subtract(roundTimeStart)
@@ -454,7 +454,7 @@ Partial Public Class Form1
                 roundTimeNow = Now
                 elapsed = roundTimeNow.Subtract(roundTimeStart)
             Loop
-            notsaid = rallania + 1
+            notsaid = lineEnd + 1
         End While
         MyMsg = " ++ End of Points ++ "
         DapiSpeak(MyMsg, 10000)
@@ -471,7 +471,7 @@ Partial Public Class Form1
             MsgBox("Error, No Points to Say")
             Exit Function
         End If
-        Dim rallania As Object
+        Dim lineEnd As Object
         dayTimeStart = Now
         Dim MyMsg As String = "Points For Today"
         DapiSpeak(MyMsg, 10000)
@@ -484,8 +484,8 @@ Partial Public Class Form1
 
         While notsaid < rtb_pointsday.TextLength
             dayTimeStart = Now
-            rallania = InStr(CInt(notsaid), rtb_pointsday.Text, vbLf)
-            MyMsg = Mid(rtb_pointsday.Text, CInt(notsaid), rallania - notsaid)
+            lineEnd = InStr(CInt(notsaid), rtb_pointsday.Text, vbLf)
+            MyMsg = Mid(rtb_pointsday.Text, CInt(notsaid), lineEnd - notsaid)
             DapiSpeak(MyMsg, 10000)
             dayTimeNow = Now
             elapsed = dayTimeNow.Subtract(dayTimeStart)
@@ -493,7 +493,7 @@ Partial Public Class Form1
                 dayTimeNow = Now
                 elapsed = dayTimeNow.Subtract(dayTimeStart)
             Loop
-            notsaid = rallania + 1
+            notsaid = lineEnd + 1
         End While
         MyMsg = " ++ End of Points ++ "
         DapiSpeak(MyMsg, 10000)
@@ -510,7 +510,7 @@ Partial Public Class Form1
             MsgBox("Error, No Points to Say")
             Exit Function
         End If
-        Dim rallania As Object
+        Dim lineEnd As Object
         monthTimeStart = Now
         Dim MyMsg As String = "Total Points for this Month"
         DapiSpeak(MyMsg, 10000)
@@ -523,8 +523,8 @@ Partial Public Class Form1
 
         While notsaid < rtb_pointsmonth.TextLength
             monthTimeStart = Now
-            rallania = InStr(CInt(notsaid), rtb_pointsmonth.Text, vbLf)
-            MyMsg = Mid(rtb_pointsmonth.Text, CInt(notsaid), rallania - notsaid)
+            lineEnd = InStr(CInt(notsaid), rtb_pointsmonth.Text, vbLf)
+            MyMsg = Mid(rtb_pointsmonth.Text, CInt(notsaid), lineEnd - notsaid)
             DapiSpeak(MyMsg, 10000)
             monthTimeNow = Now
             elapsed = monthTimeNow.Subtract(monthTimeStart)
@@ -532,7 +532,7 @@ Partial Public Class Form1
                 monthTimeNow = Now
                 elapsed = monthTimeNow.Subtract(monthTimeStart)
             Loop
-            notsaid = rallania + 1
+            notsaid = lineEnd + 1
         End While
         MyMsg = " ++ End of Points ++ "
         DapiSpeak(MyMsg, 10000)

@@ -3,7 +3,7 @@ Partial Public Class Form1
 
     Dim Start As Date
     Dim Starttime As Date
-    Dim InRound As Date
+    Dim Currenttime As Date
     Dim PauseTime As Date
     Dim Stop3 As Date
 
@@ -154,12 +154,12 @@ skip5:
                         DapiESP(TextBox2.Text, Mid(macrotext, running, loops - running), 10000)
                     End If
 
-                    InRound = Now()
+                    Currenttime = Now()
                     ' Busy-waits on the UI thread until interval milliseconds after the line was
                     ' sent, so lines are spaced by interval measured from each send; the form
                     ' stays disabled meanwhile.
-                    Do While (InRound.Subtract(Starttime).TotalMilliseconds < interval)
-                        InRound = Now()
+                    Do While (Currenttime.Subtract(Starttime).TotalMilliseconds < interval)
+                        Currenttime = Now()
                     Loop
                 End If
             Else
@@ -174,9 +174,9 @@ skip5:
                     DapiESP(TextBox2.Text, Mid(macrotext, running), 10000)
                 End If
 
-                InRound = Now()
-                Do While (InRound.Subtract(Starttime).TotalMilliseconds < interval)
-                    InRound = Now()
+                Currenttime = Now()
+                Do While (Currenttime.Subtract(Starttime).TotalMilliseconds < interval)
+                    Currenttime = Now()
                 Loop
 skip22:
             End If
@@ -348,9 +348,9 @@ skip24:
             End If
         Next
         If r2 = 0 Then
-            Dim Test1 As Object
-            Test1 = MsgBox("All current Players have been called" & ControlChars.Lf & "Do you wish to Reset ?", MsgBoxStyle.YesNo)
-            If Test1 = MsgBoxResult.Yes Then
+            Dim resetReply As Object
+            resetReply = MsgBox("All current Players have been called" & ControlChars.Lf & "Do you wish to Reset ?", MsgBoxStyle.YesNo)
+            If resetReply = MsgBoxResult.Yes Then
                 Start = Now()
                 Array.Clear(AlreadyWon, 0, AlreadyWon.Length)
                 DapiSpeak("Everyone Called, Resetting List", 10000)

@@ -20,8 +20,8 @@ Partial Public Class Form1
         Dim NewPosition As Integer
         Dim ListItem As Integer
         Dim EndOfNewposition As Integer
-        Dim i As Date
-        Dim ii As Date
+        Dim waitStart As Date
+        Dim waitNow As Date
         Dim Diff As TimeSpan
 
         If Not DapiIsVZThere() Then
@@ -94,13 +94,13 @@ Partial Public Class Form1
                                     ' before the send, pacing messages to the chat. The call's own
                                     ' time counts: with interval 2000 and a 500 ms call, it spins
                                     ' 1500 ms more. The form does not respond meanwhile.
-                                    i = Now
+                                    waitStart = Now
                                     DapiESP(AvieName, "Your Acro of ''" & Answer & "'' Has Been Accepted", 10000)
-                                    ii = Now
-                                    Diff = ii.Subtract(i)
+                                    waitNow = Now
+                                    Diff = waitNow.Subtract(waitStart)
                                     Do Until Diff.TotalMilliseconds >= interval
-                                        ii = Now
-                                        Diff = ii.Subtract(i)
+                                        waitNow = Now
+                                        Diff = waitNow.Subtract(waitStart)
                                     Loop
 
                                 End If
@@ -139,26 +139,26 @@ Partial Public Class Form1
                                         ' listed spelling changes. This reply is sent even when
                                         ' confirmations are off.
                                         ListBoxAnswers.Items.Add(Answer)
-                                        i = Now
+                                        waitStart = Now
                                         DapiESP(AvieName, "Your Acro of ''" & Answer & "'' Has Been Corrected", 10000)
-                                        ii = Now
-                                        Diff = ii.Subtract(i)
+                                        waitNow = Now
+                                        Diff = waitNow.Subtract(waitStart)
                                         Do Until Diff.TotalMilliseconds >= interval
-                                            ii = Now
-                                            Diff = ii.Subtract(i)
+                                            waitNow = Now
+                                            Diff = waitNow.Subtract(waitStart)
                                         Loop
 
                                         ListBoxRejected.Items.Add(AvieName & " - " & Answer)
                                     End If
                                 Else
                                     'unless the avie name is already in the list ''rejected answer''
-                                    i = Now
+                                    waitStart = Now
                                     DapiESP(AvieName, "Im sorry ''" & Answer & "'' Has already been sent in", 10000)
-                                    ii = Now
-                                    Diff = ii.Subtract(i)
+                                    waitNow = Now
+                                    Diff = waitNow.Subtract(waitStart)
                                     Do Until Diff.TotalMilliseconds >= interval
-                                        ii = Now
-                                        Diff = ii.Subtract(i)
+                                        waitNow = Now
+                                        Diff = waitNow.Subtract(waitStart)
                                     Loop
                                     ListBoxRejected.Items.Add(AvieName & " - " & Answer)
                                 End If
@@ -170,13 +170,13 @@ Partial Public Class Form1
 
                         'List of ''Rejects'
                         If ListBoxRejected.Items.IndexOf(AvieName & " - " & Answer) = -1 Then
-                            i = Now
+                            waitStart = Now
                             DapiESP(AvieName, "Im sorry ''" & Answer & "'' is an Invalid Answer, Please try again", 10000)
-                            ii = Now
-                            Diff = ii.Subtract(i)
+                            waitNow = Now
+                            Diff = waitNow.Subtract(waitStart)
                             Do Until Diff.TotalMilliseconds >= interval
-                                ii = Now
-                                Diff = ii.Subtract(i)
+                                waitNow = Now
+                                Diff = waitNow.Subtract(waitStart)
                             Loop
                             ListBoxRejected.Items.Add(AvieName & " - " & Answer)
                         End If
@@ -219,13 +219,13 @@ Partial Public Class Form1
                                     ListBoxAnswers.Items.Add(Answer)
 
                                     If CB_ConfirmAcro.Checked = True Then
-                                        i = Now
+                                        waitStart = Now
                                         DapiESP(AvieName, "Your Change of Acro ''" & Answer & "'' Has Been Accepted", 10000)
-                                        ii = Now
-                                        Diff = ii.Subtract(i)
+                                        waitNow = Now
+                                        Diff = waitNow.Subtract(waitStart)
                                         Do Until Diff.TotalMilliseconds >= interval
-                                            ii = Now
-                                            Diff = ii.Subtract(i)
+                                            waitNow = Now
+                                            Diff = waitNow.Subtract(waitStart)
                                         Loop
 
                                     End If
@@ -257,13 +257,13 @@ Partial Public Class Form1
                                                 EndOfNewposition = EndOfNewposition + 1
                                             Loop
                                             ListBoxAnswers.Items.Add(Answer)
-                                            i = Now
+                                            waitStart = Now
                                             DapiESP(AvieName, "Your Acro of ''" & Answer & "'' Has Been Corrected", 10000)
-                                            ii = Now
-                                            Diff = ii.Subtract(i)
+                                            waitNow = Now
+                                            Diff = waitNow.Subtract(waitStart)
                                             Do Until Diff.TotalMilliseconds >= interval
-                                                ii = Now
-                                                Diff = ii.Subtract(i)
+                                                waitNow = Now
+                                                Diff = waitNow.Subtract(waitStart)
                                             Loop
                                             ListBoxRejected.Items.Add(AvieName & " - " & Answer)
                                         End If
@@ -271,13 +271,13 @@ Partial Public Class Form1
                                         ' Replies under the same rule as above, so an older line
                                         ' is not answered after the player's later answer.
                                         If LB_Deleted.Items.IndexOf(Answer & " - " & AvieName) = -1 Or NewAnswer1(AvieName, LastNumber) = True Then
-                                            i = Now
+                                            waitStart = Now
                                             DapiESP(AvieName, "Im sorry ''" & Answer & "'' Has already been sent in, your answer has not been changed", 10000)
-                                            ii = Now
-                                            Diff = ii.Subtract(i)
+                                            waitNow = Now
+                                            Diff = waitNow.Subtract(waitStart)
                                             Do Until Diff.TotalMilliseconds >= interval
-                                                ii = Now
-                                                Diff = ii.Subtract(i)
+                                                waitNow = Now
+                                                Diff = waitNow.Subtract(waitStart)
                                             Loop
                                             ListBoxRejected.Items.Add(AvieName & " - " & Answer)
                                         End If
@@ -291,13 +291,13 @@ Partial Public Class Form1
 
                             'List of ''Rejects'
                             If ListBoxRejected.Items.IndexOf(AvieName & " - " & Answer) = -1 Then
-                                i = Now
+                                waitStart = Now
                                 DapiESP(AvieName, "Im sorry ''" & Answer & "'' is Invalid, Your Answer has not been changed", 10000)
-                                ii = Now
-                                Diff = ii.Subtract(i)
+                                waitNow = Now
+                                Diff = waitNow.Subtract(waitStart)
                                 Do Until Diff.TotalMilliseconds >= interval
-                                    ii = Now
-                                    Diff = ii.Subtract(i)
+                                    waitNow = Now
+                                    Diff = waitNow.Subtract(waitStart)
                                 Loop
                                 ListBoxRejected.Items.Add(AvieName & " - " & Answer)
                             End If
@@ -455,29 +455,29 @@ Partial Public Class Form1
     Private Function ListPhrases()
 
         Dim counter As Integer
-        Dim i As Date
-        Dim ii As Date
+        Dim waitStart As Date
+        Dim waitNow As Date
         Dim Diff As TimeSpan
-        i = Now
+        waitStart = Now
         DapiSpeak("There were " & ListBoxAnswers.Items.Count.ToString & " answers sent in", 10000)
-        ii = Now
-        Diff = ii.Subtract(i)
+        waitNow = Now
+        Diff = waitNow.Subtract(waitStart)
         Do Until Diff.TotalMilliseconds >= interval
-            ii = Now
-            Diff = ii.Subtract(i)
+            waitNow = Now
+            Diff = waitNow.Subtract(waitStart)
         Loop
         counter = 0
 
         'this reads out PHRASES and ANSWERS
 
         For counter = 1 To ListBoxAnswers.Items.Count
-            i = Now
+            waitStart = Now
             DapiSpeak(counter.ToString + ".) - " + ListBoxAnswers.Items.Item(counter - 1), 10000)
-            ii = Now
-            Diff = ii.Subtract(i)
+            waitNow = Now
+            Diff = waitNow.Subtract(waitStart)
             Do Until Diff.TotalMilliseconds >= interval
-                ii = Now
-                Diff = ii.Subtract(i)
+                waitNow = Now
+                Diff = waitNow.Subtract(waitStart)
             Loop
         Next
 
@@ -608,26 +608,26 @@ Partial Public Class Form1
     Private Function SayLetters()
 
         Dim Diff As TimeSpan
-        Dim i As Date
-        Dim ii As Date
-        i = Now
+        Dim waitStart As Date
+        Dim waitNow As Date
+        waitStart = Now
         DapiSpeak("--- Letters for Round " & RoundNumber.ToString & " ---", 10000)
-        ii = Now
-        Diff = ii.Subtract(i)
+        waitNow = Now
+        Diff = waitNow.Subtract(waitStart)
         Do Until Diff.TotalMilliseconds >= interval
-            ii = Now
-            Diff = ii.Subtract(i)
+            waitNow = Now
+            Diff = waitNow.Subtract(waitStart)
         Loop
-        i = Now
+        waitStart = Now
         DapiSpeak(CB_Question.Text, 10000)
-        ii = Now
-        Diff = ii.Subtract(i)
+        waitNow = Now
+        Diff = waitNow.Subtract(waitStart)
         Do Until Diff.TotalMilliseconds >= interval
-            ii = Now
-            Diff = ii.Subtract(i)
+            waitNow = Now
+            Diff = waitNow.Subtract(waitStart)
         Loop
 
-        i = Now
+        waitStart = Now
         If RB_Last.Checked Then
             DapiSpeak("Only your Last answer counts", 10000)
         ElseIf RB_Multi.Checked Then
@@ -635,11 +635,11 @@ Partial Public Class Form1
         Else
             DapiSpeak("Only your 1st answer counts", 10000)
         End If
-        ii = Now
-        Diff = ii.Subtract(i)
+        waitNow = Now
+        Diff = waitNow.Subtract(waitStart)
         Do Until Diff.TotalMilliseconds >= interval
-            ii = Now
-            Diff = ii.Subtract(i)
+            waitNow = Now
+            Diff = waitNow.Subtract(waitStart)
         Loop
 
     End Function

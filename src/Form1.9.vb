@@ -2,13 +2,13 @@ Partial Public Class Form1
 
     Inherits System.Windows.Forms.Form
 
-    Private l As Date
-    Private m As Date
-    Private n As Date
-    Private ai As Date
-    Private aj As Date
-    Private ak As Date
-    Private an As Date
+    Private notVotedStart As Date
+    Private scoreStart As Date
+    Private timesUpStart As Date
+    Private notVotedNow As Date
+    Private scoreNow As Date
+    Private timesUpNow As Date
+    Private tieNow As Date
 
     ''' <summary>
     ''' Reads out every player who has an answer but no recorded vote. The form stays disabled until
@@ -19,16 +19,16 @@ Partial Public Class Form1
         Dim i As Integer = 0
         Dim foundvoted As Integer
         GetVotes()
-        l = Now
+        notVotedStart = Now
         Dim t0 As TimeSpan
         DapiSpeak("The Following Need to Vote", 10000)
-        ai = Now
-        t0 = ai.Subtract(l)
+        notVotedNow = Now
+        t0 = notVotedNow.Subtract(notVotedStart)
         ' Busy-waits on the UI thread until interval milliseconds have passed since the DapiSpeak
         ' call, so each spoken line gets at least that gap before the next one.
         While t0.TotalMilliseconds < interval
-            ai = Now
-            t0 = ai.Subtract(l)
+            notVotedNow = Now
+            t0 = notVotedNow.Subtract(notVotedStart)
         End While
 
         While i < Avie.Length
@@ -37,13 +37,13 @@ Partial Public Class Form1
                 ' name that appears again later in Avie, so each player is read out once, at their
                 ' last occurrence.
                 If (Array.IndexOf(AvieNameVote, Avie.GetValue(i)) = -1) And (Not (Avie.GetValue(i) = "Hosts Answer")) And (Array.IndexOf(Avie, Avie.GetValue(i), (i + 1)) = -1) Then
-                    l = Now
+                    notVotedStart = Now
                     DapiSpeak(Avie.GetValue(i), 10000)
-                    ai = Now
-                    t0 = ai.Subtract(l)
+                    notVotedNow = Now
+                    t0 = notVotedNow.Subtract(notVotedStart)
                     While t0.TotalMilliseconds < interval
-                        ai = Now
-                        t0 = ai.Subtract(l)
+                        notVotedNow = Now
+                        t0 = notVotedNow.Subtract(notVotedStart)
                     End While
                     foundvoted = 1
 
@@ -129,7 +129,7 @@ Partial Public Class Form1
                 myansnamevote = Avie.GetValue(myansword)
                 ' TextBox1 carries the count as text so "1" can be spoken in the singular.
                 TextBox1.Text = TimesVoted
-                m = Now
+                scoreStart = Now
                 ' The author scores the votes only if they voted themselves, unless CB_NoVoteScore
                 ' is unchecked.
                 If (Array.IndexOf(AvieNameVote, myansnamevote) > -1) Or (CB_NoVoteScore.Checked = False) Then
@@ -157,11 +157,11 @@ Partial Public Class Form1
                         DapiSpeak(ListBoxAnswers.Items(Vote.GetValue(i) - 1) + ", by '" + myansnamevote + "' Got " + TextBox1.Text + " Votes, But they did not vote so gets '0' points", 10000)
                     End If
                 End If
-                aj = Now
-                t1 = aj.Subtract(m)
+                scoreNow = Now
+                t1 = scoreNow.Subtract(scoreStart)
                 While t1.TotalMilliseconds < interval
-                    aj = Now
-                    t1 = aj.Subtract(m)
+                    scoreNow = Now
+                    t1 = scoreNow.Subtract(scoreStart)
                 End While
                 TimesVoted = 1
             End If
@@ -169,13 +169,13 @@ Partial Public Class Form1
         End While
         ' The bonus applies only when enabled and at least one answer got a vote.
         If (CB_Votes.Checked = True) And (VoteTimes.GetValue(0) <> 0) Then
-            m = Now
+            scoreStart = Now
             DapiSpeak(" -- The following Voted for Winning Phrase and gain an Extra Point -- ", 10000)
-            aj = Now
-            t1 = aj.Subtract(m)
+            scoreNow = Now
+            t1 = scoreNow.Subtract(scoreStart)
             While t1.TotalMilliseconds < interval
-                aj = Now
-                t1 = aj.Subtract(m)
+                scoreNow = Now
+                t1 = scoreNow.Subtract(scoreStart)
             End While
             i = 0
             ' Loops over every answer tied with the top count, so each voter for any tied winner
@@ -193,13 +193,13 @@ Partial Public Class Form1
                         Else
                             myarround2.SetValue(myarround2.GetValue(myansword) + 1, myansword)
                         End If
-                        m = Now
+                        scoreStart = Now
                         DapiSpeak(myansnamevote, 10000)
-                        aj = Now
-                        t1 = aj.Subtract(m)
+                        scoreNow = Now
+                        t1 = scoreNow.Subtract(scoreStart)
                         While t1.TotalMilliseconds < interval
-                            aj = Now
-                            t1 = aj.Subtract(m)
+                            scoreNow = Now
+                            t1 = scoreNow.Subtract(scoreStart)
                         End While
                     End If
 
@@ -207,13 +207,13 @@ Partial Public Class Form1
                 i = i + 1
             End While
         End If
-        m = Now
+        scoreStart = Now
         DapiSpeak(" ++ End Of List ++ ", 10000)
-        aj = Now
-        t1 = aj.Subtract(m)
+        scoreNow = Now
+        t1 = scoreNow.Subtract(scoreStart)
         While t1.TotalMilliseconds < interval
-            aj = Now
-            t1 = aj.Subtract(m)
+            scoreNow = Now
+            t1 = scoreNow.Subtract(scoreStart)
         End While
         roundtoday2()
         ' Stage 3 means scores are done. Only the question and next-round controls stay usable.
@@ -278,14 +278,14 @@ Partial Public Class Form1
                         ' Reached at zero or below. Timer1 stays off, and the stage changes.
                         Button_pausecountdown.Enabled = False
                         Enabled = False
-                        n = Now
+                        timesUpStart = Now
                         Dim t As TimeSpan
                         DapiSpeak("Times Up!!", 10000)
-                        ak = Now
-                        t = ak.Subtract(n)
+                        timesUpNow = Now
+                        t = timesUpNow.Subtract(timesUpStart)
                         While t.TotalMilliseconds < interval
-                            ak = Now
-                            t = ak.Subtract(n)
+                            timesUpNow = Now
+                            t = timesUpNow.Subtract(timesUpStart)
                         End While
                         'change of stage
                         If GameStage = 1 Then

@@ -3,7 +3,7 @@ Imports System.IO
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private z As Date
+    Private announceNow As Date
 
     Private Sub Form1_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         ' The build version is appended to whatever title the designer set.
@@ -291,18 +291,18 @@ Partial Public Class Form1
         s1 = " * Acromainia " + version_no + " By Fenbedex * "
         DapiSpeak(s1, 10000)
         violation = 0
-        a = Now
-        z = Now
-        span = z.Subtract(a)
+        announceStart = Now
+        announceNow = Now
+        span = announceNow.Subtract(announceStart)
         ' Wait one second so the announcement has reached the chat before it is read back.
         Do Until span.TotalSeconds >= 1
-            z = Now
-            span = z.Subtract(a)
+            announceNow = Now
+            span = announceNow.Subtract(announceStart)
         Loop
 
-        a = Now
-        z = Now
-        span = z.Subtract(a)
+        announceStart = Now
+        announceNow = Now
+        span = announceNow.Subtract(announceStart)
         ' Make Sure you Virtual zones is there      ** Make Sure U get hostname - VZ
         Do Until StrComp(hostname, "Unknown") <> 0 Or violation <> 0 Or span.TotalSeconds >= 10
             RichTextBox1.Clear()
@@ -319,8 +319,8 @@ Partial Public Class Form1
                 Else
                     RichTextBox1.Text = DapiGetText(CStr(dmy), Len(dmy), 1500)
                 End If
-                z = Now
-                span = z.Subtract(a)
+                announceNow = Now
+                span = announceNow.Subtract(announceStart)
                 If span.TotalSeconds > 10 Then violation = 1
             Loop
             If violation = 0 Then
@@ -352,8 +352,8 @@ Partial Public Class Form1
                     hostname = Mid(RichTextBox1.Text, i + 1, loop1 - i - 1)
                 End If
             End If
-            z = Now
-            span = z.Subtract(a)
+            announceNow = Now
+            span = announceNow.Subtract(announceStart)
         Loop
 
         If violation = 0 And StrComp(hostname, "Unknown") <> 0 Then
@@ -426,8 +426,8 @@ Partial Public Class Form1
 
     End Function
     Private Function loadpointsfile(ByVal filename As String)
-        Dim startpos, roundpos, finishpos, x, i, y, winsize As Integer
-        Dim dmn As Integer
+        Dim startpos, roundpos, finishpos, x, i, y, weekpos As Integer
+        Dim points As Integer
         RTB_Points.Clear()
         If StrComp(filename, "") <> 0 Then
             RTB_Points.Text = File.ReadAllText(filename)
@@ -435,9 +435,9 @@ Partial Public Class Form1
             roundpos = InStr(1, RTB_Points.Text, "============Round Points===============")
             finishpos = InStr(1, RTB_Points.Text, "============Daily Points===============")
             x = InStr(1, RTB_Points.Text, "===========Monthly Points==============")
-            winsize = InStr(1, RTB_Points.Text, "=========Week by Week Points============")
+            weekpos = InStr(1, RTB_Points.Text, "=========Week by Week Points============")
             ' With no week-by-week header, the monthly section runs to the end of the file.
-            If winsize < 1 Then winsize = RTB_Points.TextLength
+            If weekpos < 1 Then weekpos = RTB_Points.TextLength
             ' All three headers must be present, or nothing is cleared or loaded.
             If roundpos < 1 Or finishpos < 1 Or x < 1 Then
                 MsgBox("Error Unable to Load, Unsupported File")
@@ -465,8 +465,8 @@ Partial Public Class Form1
                         startpos = y + 3
                         y = InStr(startpos, RTB_Points.Text, vbLf)
                         tb_pointsmanual.Text = Mid(RTB_Points.Text, startpos, y - startpos)
-                        dmn = CInt(tb_pointsmanual.Text)
-                        myarround2.SetValue(dmn, i)
+                        points = CInt(tb_pointsmanual.Text)
+                        myarround2.SetValue(points, i)
                         startpos = y + 1
                         i = i + 1
                     Loop
@@ -482,8 +482,8 @@ Partial Public Class Form1
                         startpos = y + 3
                         y = InStr(startpos, RTB_Points.Text, vbLf)
                         tb_pointsmanual.Text = Mid(RTB_Points.Text, startpos, y - startpos)
-                        dmn = CInt(tb_pointsmanual.Text)
-                        myarrday2.SetValue(dmn, i)
+                        points = CInt(tb_pointsmanual.Text)
+                        myarrday2.SetValue(points, i)
                         startpos = y + 1
                         i = i + 1
                     Loop
@@ -491,16 +491,16 @@ Partial Public Class Form1
                 i = 0
                 ' Skip the monthly header's 40 characters.
                 startpos = startpos + 40
-                If winsize - x > 40 Then
-                    Do While startpos < winsize
+                If weekpos - x > 40 Then
+                    Do While startpos < weekpos
                         y = InStr(startpos, RTB_Points.Text, " = ")
                         tb_pointsmanual.Text = Mid(RTB_Points.Text, startpos, y - startpos)
                         myarrmonth.SetValue(tb_pointsmanual.Text, i)
                         startpos = y + 3
                         y = InStr(startpos, RTB_Points.Text, vbLf)
                         tb_pointsmanual.Text = Mid(RTB_Points.Text, startpos, y - startpos)
-                        dmn = CInt(tb_pointsmanual.Text)
-                        myarrmonth2.SetValue(dmn, i)
+                        points = CInt(tb_pointsmanual.Text)
+                        myarrmonth2.SetValue(points, i)
                         startpos = y + 1
                         i = i + 1
                     Loop
@@ -508,7 +508,7 @@ Partial Public Class Form1
                 RTB_weekbyweek.Clear()
                 ' Week-by-week text is kept verbatim from its header to the end. Anything under 10
                 ' characters is discarded.
-                RTB_weekbyweek.Text = Mid(RTB_Points.Text, winsize)
+                RTB_weekbyweek.Text = Mid(RTB_Points.Text, weekpos)
                 If RTB_weekbyweek.TextLength < 10 Then RTB_weekbyweek.Clear()
             End If
         End If
