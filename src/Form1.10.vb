@@ -18,7 +18,7 @@ Partial Public Class Form1
             RichTextBox1.Clear()
             ' The first three lines are the question, the round and the stage. Recovery reads them
             ' by position, so nothing may be inserted before them.
-            RichTextBox1.AppendText(CB_Question.Text.ToString & vbLf)
+            RichTextBox1.AppendText(CB_Question.Text & vbLf)
             RichTextBox1.AppendText(RoundNumber.ToString & vbLf)
             RichTextBox1.AppendText(GameStage.ToString & vbLf)
             Dim n As Integer
@@ -190,7 +190,7 @@ Partial Public Class Form1
             Button_NextRound.Enabled = False
             RichTextBox1.Text = System.IO.File.ReadAllText(recoverpath + "\AcroBackUp.hbf")
             Dim CharLoc As Integer
-            CharLoc = InStr(1, RichTextBox1.Text, Chr(10))
+            CharLoc = InStr(1, RichTextBox1.Text, vbLf)
             Dim pointer As Integer
             Dim current As Integer
             Dim val As String
@@ -199,12 +199,12 @@ Partial Public Class Form1
             val = Mid(RichTextBox1.Text, 1, CharLoc - 1)
             CB_Question.Text = val
             pointer = CharLoc + 1
-            CharLoc = InStr(pointer, RichTextBox1.Text, Chr(10))
+            CharLoc = InStr(pointer, RichTextBox1.Text, vbLf)
             TextBox1.Text = Mid(RichTextBox1.Text, pointer, CharLoc - pointer)
             ' This is an implicit conversion. A non-numeric line throws InvalidCastException.
             RoundNumber = TextBox1.Text
             pointer = CharLoc + 1
-            CharLoc = InStr(pointer, RichTextBox1.Text, Chr(10))
+            CharLoc = InStr(pointer, RichTextBox1.Text, vbLf)
             TextBox1.Text = Mid(RichTextBox1.Text, pointer, CharLoc - pointer)
             GameStage = TextBox1.Text
             Dim t2 As Integer
@@ -227,7 +227,7 @@ Partial Public Class Form1
             ' plus the 12 characters of "DP Winner = ".
             Do While pointer > 0 And pointer < t2
                 pointer = pointer + 13
-                current = InStr(pointer, RichTextBox1.Text, Chr(10))
+                current = InStr(pointer, RichTextBox1.Text, vbLf)
                 Dim empty As Integer
                 ' If the array has no empty slot left, IndexOf returns -1 and SetValue throws.
                 ' Every array must already exist with enough free slots.
@@ -237,28 +237,28 @@ Partial Public Class Form1
             Loop
             ' Starts at the first line after the marker line. Each section ends where the next
             ' marker begins.
-            pointer = InStr(t2 + 1, RichTextBox1.Text, Chr(10))
+            pointer = InStr(t2 + 1, RichTextBox1.Text, vbLf)
             pointer = pointer + 1
             Do While pointer < t3
-                current = InStr(pointer, RichTextBox1.Text, Chr(10))
+                current = InStr(pointer, RichTextBox1.Text, vbLf)
                 Dim empty As Integer
                 empty = Array.IndexOf(Answers, Nothing)
                 Answers.SetValue(Mid(RichTextBox1.Text, pointer, current - pointer), empty)
                 pointer = current + 1
             Loop
-            pointer = InStr(t3 + 1, RichTextBox1.Text, Chr(10))
+            pointer = InStr(t3 + 1, RichTextBox1.Text, vbLf)
             pointer = pointer + 1
             Do While pointer < t4
-                current = InStr(pointer, RichTextBox1.Text, Chr(10))
+                current = InStr(pointer, RichTextBox1.Text, vbLf)
                 Dim empty As Integer
                 empty = Array.IndexOf(Avie, Nothing)
                 Avie.SetValue(Mid(RichTextBox1.Text, pointer, current - pointer), empty)
                 pointer = current + 1
             Loop
-            pointer = InStr(t4 + 1, RichTextBox1.Text, Chr(10))
+            pointer = InStr(t4 + 1, RichTextBox1.Text, vbLf)
             pointer = pointer + 1
             Do While pointer < t5
-                current = InStr(pointer, RichTextBox1.Text, Chr(10))
+                current = InStr(pointer, RichTextBox1.Text, vbLf)
                 Dim empty As Integer
                 empty = Array.IndexOf(AvieVote, 0)
                 Dim val2 As Integer
@@ -267,36 +267,36 @@ Partial Public Class Form1
                 AvieVote.SetValue(val2, empty)
                 pointer = current + 1
             Loop
-            pointer = InStr(t5 + 1, RichTextBox1.Text, Chr(10))
+            pointer = InStr(t5 + 1, RichTextBox1.Text, vbLf)
             pointer = pointer + 1
             Do While pointer < t6
-                current = InStr(pointer, RichTextBox1.Text, Chr(10))
+                current = InStr(pointer, RichTextBox1.Text, vbLf)
                 Dim empty As Integer
                 empty = Array.IndexOf(AvieNameVote, Nothing)
 
                 AvieNameVote.SetValue(Mid(RichTextBox1.Text, pointer, current - pointer), empty)
                 pointer = current + 1
             Loop
-            pointer = InStr(t6 + 1, RichTextBox1.Text, Chr(10))
+            pointer = InStr(t6 + 1, RichTextBox1.Text, vbLf)
             pointer = pointer + 1
             Do While pointer < t7
-                current = InStr(pointer, RichTextBox1.Text, Chr(10))
+                current = InStr(pointer, RichTextBox1.Text, vbLf)
                 ListBoxAnswers.Items.Add(Mid(RichTextBox1.Text, pointer, current - pointer))
                 pointer = current + 1
             Loop
-            pointer = InStr(t7 + 1, RichTextBox1.Text, Chr(10))
+            pointer = InStr(t7 + 1, RichTextBox1.Text, vbLf)
             pointer = pointer + 1
             Do While pointer < t8
                 Dim empty As Integer
                 empty = Array.IndexOf(VotePatternAvie, Nothing)
-                current = InStr(pointer, RichTextBox1.Text, Chr(10))
+                current = InStr(pointer, RichTextBox1.Text, vbLf)
                 VotePatternAvie.SetValue(Mid(RichTextBox1.Text, pointer, current - pointer), empty)
                 pointer = current + 1
                 current = InStr(pointer, RichTextBox1.Text, ":::")
                 If current > 0 Then
                     VotePatternVotes.SetValue(Mid(RichTextBox1.Text, pointer, current - pointer), empty)
                     pointer = current + 1
-                    current = InStr(pointer, RichTextBox1.Text, Chr(10))
+                    current = InStr(pointer, RichTextBox1.Text, vbLf)
                     pointer = current + 1
                 Else
                     ' When no ":::" follows, the pointer jumps to the end marker to stop the loop.

@@ -177,8 +177,7 @@ Partial Public Class Form1
             ' indexes.
             Avie.SetValue(Nothing, XAnswers)
             Answers.SetValue(Nothing, XAnswers)
-            Dim [Rem] As Integer = ListBoxAnswers.SelectedIndex
-            ListBoxAnswers.Items.RemoveAt([Rem])
+            ListBoxAnswers.Items.RemoveAt(ListBoxAnswers.SelectedIndex)
         End If
     End Sub
 

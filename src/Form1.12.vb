@@ -26,7 +26,7 @@ Partial Public Class Form1
         GB_TieBreaker.Enabled = False
         Array.Clear(GetText, 0, GetText.Length)
         Array.Clear(GetTextPick, 0, GetTextPick.Length)
-        Dim InputLine As String = New String(Chr(0), 32678)
+        Dim InputLine As String = New String(ControlChars.NullChar, 32678)
         RichTextBox1.Text = DapiGetText(InputLine, Len(InputLine), 1500)
         ' Fewer than 5 characters back is treated as a timeout.
         If RichTextBox1.TextLength < 5 Then

@@ -73,7 +73,7 @@ Partial Public Class Form1
     ''' This is a String, so tests must compare text such as "yes", not a Boolean.
     ''' </summary>
     Public Shared Saved As String = "yes"
-    Public Shared SavingBackup As String = False
+    Public Shared SavingBackup As Boolean = False
 
     ''' <summary>
     ''' GetTextPick has the same bound, so an index valid here is valid there.

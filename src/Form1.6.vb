@@ -32,8 +32,7 @@ Partial Public Class Form1
         ShowPointsMonth()
         ' Every add, change and round-to-day move ends in this routine, so the points file is
         ' rewritten after each edit.
-        Dim mypath As String = recoverpath + "\ACROpoints.hps"
-        savePointsfile(mypath)
+        savePointsfile(recoverpath + "\ACROpoints.hps")
 
         Saved = "no"
     End Function
@@ -416,14 +415,14 @@ Partial Public Class Form1
             MsgBox("VZones is not running")
             Exit Function
         End If
-        Dim notsaid As Object = 1
+        Dim notsaid As Integer = 1
         ' A listed line holds at least a name, " = ", a number and a break, so fewer than 4
         ' characters means nothing is listed.
         If rtb_pointsround.TextLength < 4 Then
             MsgBox("Error, No Points to Say")
             Exit Function
         End If
-        Dim lineEnd As Object
+        Dim lineEnd As Integer
         roundTimeStart = Now
         TextBox1.Text = RoundNumber
         Dim MyMsg As String = "Points For Round " & TextBox1.Text
@@ -445,8 +444,8 @@ Partial Public Class Form1
         ' negative.
         While notsaid < rtb_pointsround.TextLength
             roundTimeStart = Now
-            lineEnd = InStr(CInt(notsaid), rtb_pointsround.Text, vbLf)
-            MyMsg = Mid(rtb_pointsround.Text, CInt(notsaid), lineEnd - notsaid)
+            lineEnd = InStr(notsaid, rtb_pointsround.Text, vbLf)
+            MyMsg = Mid(rtb_pointsround.Text, notsaid, lineEnd - notsaid)
             DapiSpeak(MyMsg, 10000)
             roundTimeNow = Now
             elapsed = roundTimeNow.Subtract(roundTimeStart)
@@ -466,12 +465,12 @@ Partial Public Class Form1
             MsgBox("VZones is not running")
             Exit Function
         End If
-        Dim notsaid As Object = 1
+        Dim notsaid As Integer = 1
         If rtb_pointsday.TextLength < 4 Then
             MsgBox("Error, No Points to Say")
             Exit Function
         End If
-        Dim lineEnd As Object
+        Dim lineEnd As Integer
         dayTimeStart = Now
         Dim MyMsg As String = "Points For Today"
         DapiSpeak(MyMsg, 10000)
@@ -484,8 +483,8 @@ Partial Public Class Form1
 
         While notsaid < rtb_pointsday.TextLength
             dayTimeStart = Now
-            lineEnd = InStr(CInt(notsaid), rtb_pointsday.Text, vbLf)
-            MyMsg = Mid(rtb_pointsday.Text, CInt(notsaid), lineEnd - notsaid)
+            lineEnd = InStr(notsaid, rtb_pointsday.Text, vbLf)
+            MyMsg = Mid(rtb_pointsday.Text, notsaid, lineEnd - notsaid)
             DapiSpeak(MyMsg, 10000)
             dayTimeNow = Now
             elapsed = dayTimeNow.Subtract(dayTimeStart)
@@ -505,12 +504,12 @@ Partial Public Class Form1
             MsgBox("VZones is not running")
             Exit Function
         End If
-        Dim notsaid As Object = 1
+        Dim notsaid As Integer = 1
         If rtb_pointsmonth.TextLength < 4 Then
             MsgBox("Error, No Points to Say")
             Exit Function
         End If
-        Dim lineEnd As Object
+        Dim lineEnd As Integer
         monthTimeStart = Now
         Dim MyMsg As String = "Total Points for this Month"
         DapiSpeak(MyMsg, 10000)
@@ -523,8 +522,8 @@ Partial Public Class Form1
 
         While notsaid < rtb_pointsmonth.TextLength
             monthTimeStart = Now
-            lineEnd = InStr(CInt(notsaid), rtb_pointsmonth.Text, vbLf)
-            MyMsg = Mid(rtb_pointsmonth.Text, CInt(notsaid), lineEnd - notsaid)
+            lineEnd = InStr(notsaid, rtb_pointsmonth.Text, vbLf)
+            MyMsg = Mid(rtb_pointsmonth.Text, notsaid, lineEnd - notsaid)
             DapiSpeak(MyMsg, 10000)
             monthTimeNow = Now
             elapsed = monthTimeNow.Subtract(monthTimeStart)

@@ -212,7 +212,7 @@ skip24:
 
         Dim fileout As New System.IO.FileStream(filename, IO.FileMode.Create)
         Dim pointswrite As New System.IO.StreamWriter(fileout)
-        pointswrite.WriteLine(action.ToString)
+        pointswrite.WriteLine(action)
         pointswrite.Close()
         fileout.Close()
     End Function
@@ -220,7 +220,6 @@ skip24:
     Private Function LoadMacrosFromfile(ByVal filename As String) As System.Object
         Dim value As Integer = 0
         Dim nextend As String = "1"
-        Dim nextend2 As Integer
         Dim running As Integer = 1
         Dim loops As Integer
         Dim strLen As Integer
@@ -244,8 +243,7 @@ skip24:
             ' at 15, so slot 0 is Mid(action, 8, 7) = "Macro 0".
             MacroArray.SetValue(Mid(action, running + strLen, loops - running - strLen), value)
             value += 1
-            nextend2 = value + 1
-            nextend = nextend2
+            nextend = value + 1
             ' strLen takes the length of the marker just found before Search moves on, because
             ' that marker is where the next slot's text begins; from slot 10 on the marker grows
             ' to eight characters.
@@ -424,10 +422,9 @@ skip32:
 
     Private Sub NumericUpDown2_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown2.ValueChanged
         Dim xx As Integer = NumericUpDown2.Value
-        Dim s As String
-        s = CType(xx, String)
+
         RichTextBox2.Text = MacroArray.GetValue(xx)
-        GroupBox_Macro.Text = "Macro " & s
+        GroupBox_Macro.Text = "Macro " & xx
     End Sub
 
     Private Sub Button_macro1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_macro1.Click

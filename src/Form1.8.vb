@@ -31,7 +31,7 @@ Partial Public Class Form1
         RichTextBox1.Clear()
         ' Passes a buffer of 32678 null characters and its length. The grabbed text replaces the
         ' box contents.
-        RichTextBox1.Text = DapiGetText(New String(Chr(0), 32678), Len(New String(Chr(0), 32678)), 1500)
+        RichTextBox1.Text = DapiGetText(New String(ControlChars.NullChar, 32678), Len(New String(ControlChars.NullChar, 32678)), 1500)
         ' Fewer than 5 characters counts as a timeout. Retrying calls this function again, nested
         ' inside the current call.
         If RichTextBox1.TextLength < 5 Then
@@ -507,7 +507,7 @@ Partial Public Class Form1
             MsgBox("VZones is not running")
         Else
             RichTextBox1.Clear()
-            RichTextBox1.Text = DapiGetText(New String(Chr(0), 32678), Len(New String(Chr(0), 32678)), 1500)
+            RichTextBox1.Text = DapiGetText(New String(ControlChars.NullChar, 32678), Len(New String(ControlChars.NullChar, 32678)), 1500)
             If RichTextBox1.TextLength < 5 Then
                 If MsgBox("DapiTimeOut - No Text Grabbed, Do you want to Try Again ?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                     GetVotes()

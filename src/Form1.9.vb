@@ -267,7 +267,7 @@ Partial Public Class Form1
             ' If VZones is not running, the timer stays off. The countdown resumes only through
             ' the pause button.
             If DapiIsVZThere() = False Then
-                MsgBox("VZones is not running" & Chr(10) & "Countdown Paused")
+                MsgBox("VZones is not running" & vbLf & "Countdown Paused")
                 Button_pausecountdown.Text = "Resume CountDown"
             Else
                 If timeleft < 2 Then

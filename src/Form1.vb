@@ -176,12 +176,7 @@ Partial Public Class Form1
 #End Region
 
 #Region "Global Declarations"
-    ''' <summary>
-    ''' Shared, so there is one value for all instances of Form1, and it keeps that value when a new
-    ''' form is created. Typed as Object, so it holds whatever was last assigned, and Nothing until
-    ''' then. Readers have to convert it before using it as a path string.
-    ''' </summary>
-    Public Shared recoverpath As Object
+    Public Shared recoverpath As String
     ''' <summary>
     ''' Shared and Integer, so it starts at zero and is not reset by creating another Form1.
     ''' Anything that reads it before a countdown sets it gets zero.

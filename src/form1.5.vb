@@ -275,7 +275,7 @@ Partial Public Class Form1
     End Sub
     Private Sub Button_start_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_start.Click
         Dim span As System.TimeSpan
-        Dim dmy As Object
+        Dim dmy As String
         Dim s1 As String
         Dim startpos, x, i, violation, loop1 As Integer
         ' The form stays disabled while waiting on the chat so the button cannot be re-entered.
@@ -309,7 +309,7 @@ Partial Public Class Form1
             ' A buffer of 32678 null characters is passed for DapiGetText to fill, with its
             ' length.
             dmy = New [String](ControlChars.NullChar, 32678)
-            RichTextBox1.Text = DapiGetText(CStr(dmy), Len(dmy), 1500)
+            RichTextBox1.Text = DapiGetText(dmy, Len(dmy), 1500)
             ' Keep reading until at least 5 characters come back, or more than 10 seconds have
             ' passed.
             Do Until RichTextBox1.TextLength >= 5 Or violation <> 0
@@ -317,7 +317,7 @@ Partial Public Class Form1
                     MsgBox("VZones is not running")
                     violation = 1
                 Else
-                    RichTextBox1.Text = DapiGetText(CStr(dmy), Len(dmy), 1500)
+                    RichTextBox1.Text = DapiGetText(dmy, Len(dmy), 1500)
                 End If
                 announceNow = Now
                 span = announceNow.Subtract(announceStart)
