@@ -201,7 +201,6 @@ Partial Public Class Form1
             pointer = CharLoc + 1
             CharLoc = InStr(pointer, RichTextBox1.Text, vbLf)
             TextBox1.Text = Mid(RichTextBox1.Text, pointer, CharLoc - pointer)
-            ' This is an implicit conversion. A non-numeric line throws InvalidCastException.
             RoundNumber = TextBox1.Text
             pointer = CharLoc + 1
             CharLoc = InStr(pointer, RichTextBox1.Text, vbLf)
@@ -262,7 +261,6 @@ Partial Public Class Form1
                 Dim empty As Integer
                 empty = Array.IndexOf(AvieVote, 0)
                 Dim val2 As Integer
-                ' This is an implicit conversion from text. A non-numeric line throws.
                 val2 = Mid(RichTextBox1.Text, pointer, current - pointer)
                 AvieVote.SetValue(val2, empty)
                 pointer = current + 1

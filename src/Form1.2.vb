@@ -5,16 +5,10 @@ Partial Public Class Form1
 #Region " Windows Form Designer generated code "
 
     Public Sub New()
-        ' InitializeComponent creates every control below. Until it runs, those fields are Nothing
-        ' and their Handles events are not wired.
         MyBase.New()
         InitializeComponent()
     End Sub
 
-    ''' <summary>
-    ''' Designer components are released only when disposing is True. The base Dispose must run in
-    ''' both cases, so keep it outside the If.
-    ''' </summary>
     Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
         If disposing Then
             If Not (components Is Nothing) Then
@@ -41,10 +35,6 @@ Partial Public Class Form1
     Public Shared Avie(500) As String
     Public Shared AvieVote(500) As Integer
     Public Shared AvieNameVote(500) As String
-    ''' <summary>
-    ''' RoundNumber and GameStage start at 0 and keep their values until changed, since they are
-    ''' Shared.
-    ''' </summary>
     Public Shared RoundNumber As Integer = 0
     Public Shared GameStage As Integer = 0
     '>>--------------------------/1 DIMension------------------------------<<
@@ -56,10 +46,6 @@ Partial Public Class Form1
 
     '>>---------------------------ACROSTICS-------------------------------<<
     Public Shared myarround(500) As String
-    ''' <summary>
-    ''' This has the same bound as myarround, so any index valid in one is valid in the other. Keep
-    ''' the two sizes in step.
-    ''' </summary>
     Public Shared myarround2(500) As Integer
     Public Shared myarrday(500) As String
     Public Shared myarrday2(500) As Integer
@@ -69,27 +55,15 @@ Partial Public Class Form1
     '>>---------------------------ACROSTICS-------------------------------<<
 
     Public Shared PointsView As Integer = 1
-    ''' <summary>
-    ''' This is a String, so tests must compare text such as "yes", not a Boolean.
-    ''' </summary>
     Public Shared Saved As String = "yes"
     Public Shared SavingBackup As Boolean = False
 
-    ''' <summary>
-    ''' GetTextPick has the same bound, so an index valid here is valid there.
-    ''' </summary>
     Public Shared GetText(500) As String
     Public Shared GetTextPick(500) As Integer
 
-    ''' <summary>
-    ''' RoundPick has the same bound, so an index valid here is valid there.
-    ''' </summary>
     Public Shared RoundNames(500) As String 'Store each round's name
     Public Shared RoundPick(500) As Integer
 
-    ''' <summary>
-    ''' Each holds three elements, indexes 0 to 2, and each is Nothing until assigned.
-    ''' </summary>
     Public Shared TBArray(2) As System.Array
     Public Shared TBArray2(2) As System.Array
 

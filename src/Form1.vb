@@ -8,11 +8,6 @@ Partial Public Class Form1
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
-    ''' <summary>
-    ''' Declared WithEvents so that methods elsewhere in the class can attach with Handles clauses.
-    ''' Assigning a different control to one of these fields moves those handlers to the new
-    ''' control, and setting the field to Nothing detaches them.
-    ''' </summary>
     Friend WithEvents NUD_A As System.Windows.Forms.NumericUpDown
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents Button_Generate As System.Windows.Forms.Button
@@ -113,10 +108,6 @@ Partial Public Class Form1
     Friend WithEvents Button_pausecountdown As System.Windows.Forms.Button
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents Button_start As System.Windows.Forms.Button
-    ''' <summary>
-    ''' A Windows Forms timer raises Tick on the UI thread, so handlers can update controls
-    ''' directly. A slow handler also stalls the window and delays the next tick.
-    ''' </summary>
     Friend WithEvents Timer1 As System.Windows.Forms.Timer
     Friend WithEvents TextBoxanswer As System.Windows.Forms.TextBox
     Friend WithEvents Label26 As System.Windows.Forms.Label
@@ -154,22 +145,9 @@ Partial Public Class Form1
     Friend WithEvents rtb_pointsmonth As System.Windows.Forms.RichTextBox
 
 #Region "vz declarations"
-    ''' <summary>
-    ''' These Declare statements have no Ansi, Unicode or Auto modifier, so VB uses Ansi. Strings
-    ''' are converted to the system code page on the way in and out, and characters outside that
-    ''' page do not survive. The DLL is loaded on the first call, not at startup. If vzdapi.dll
-    ''' cannot be found, the exception is raised at whichever call comes first.
-    ''' </summary>
     Private Declare Function DapiStart Lib "vzdapi.dll" (ByVal AppName As String) As Boolean
     Private Declare Function DapiStop Lib "vzdapi.dll" () As Integer
-    ''' <summary>
-    ''' A Boolean return is marshalled as a 4-byte Win32 BOOL by default. Any nonzero result reads
-    ''' as True.
-    ''' </summary>
     Private Declare Function DapiIsVZThere Lib "vzdapi.dll" () As Boolean
-    ''' <summary>
-    ''' Integer is 32 bits in VB.NET, so length and Timeout go across as 32-bit values.
-    ''' </summary>
     Private Declare Function DapiGetText Lib "vzdapi.dll" (ByVal Buffer As String, ByVal length As Integer, ByVal Timeout As Integer) As String
     Private Declare Function DapiSpeak Lib "vzdapi.dll" (ByVal txt As String, ByVal Timeout As Integer) As Boolean
     Private Declare Function DapiESP Lib "vzdapi.dll" (ByVal Avatar As String, ByVal txt As String, ByVal Timeout As Integer) As Boolean
@@ -177,16 +155,7 @@ Partial Public Class Form1
 
 #Region "Global Declarations"
     Public Shared recoverpath As String
-    ''' <summary>
-    ''' Shared and Integer, so it starts at zero and is not reset by creating another Form1.
-    ''' Anything that reads it before a countdown sets it gets zero.
-    ''' </summary>
     Public Shared timeleft As Integer
-    ''' <summary>
-    ''' Int32 is the same type as Integer. All three totals are Shared and start at zero. They are
-    ''' not cleared by creating a new form, so any reset for a new round, day or month has to assign
-    ''' zero explicitly.
-    ''' </summary>
     Public Shared Total_Round, Total_Day, Total_Month As Int32
 #End Region
 
