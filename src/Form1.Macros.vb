@@ -5,7 +5,7 @@ Partial Public Class Form1
     Dim Starttime As Date
     Dim Currenttime As Date
     Dim PauseTime As Date
-    Dim Stop3 As Date
+    Dim Addedtime As Date
 
 
 #Region "PointsSubs"
@@ -59,10 +59,10 @@ skip4:
 
             ' Only a day list with content is logged.
             If rtb_pointsday.TextLength > 3 Then
-                Stop3 = Now
+                Addedtime = Now
                 RTB_weekbyweek.AppendText("=========Week by Week Points============")
                 RTB_weekbyweek.AppendText(ControlChars.NewLine)
-                RTB_weekbyweek.AppendText("====== Added on " & Stop3 & " ======")
+                RTB_weekbyweek.AppendText("====== Added on " & Addedtime & " ======")
                 RTB_weekbyweek.AppendText(ControlChars.NewLine)
                 RTB_weekbyweek.AppendText(rtb_pointsday.Text)
             End If

@@ -35,8 +35,8 @@ Partial Public Class Form1
         End If
         topListNow = Now()
         elapsedTime = topListNow.Subtract(topListStart)
-        ' y is taken before speaking, so the interval counts from the start of the line and
-        ' includes speech time.
+        ' topListStart is taken before speaking, so the interval counts from the start of the
+        ' line and includes speech time.
         While elapsedTime.TotalMilliseconds < interval
             topListNow = Now()
             elapsedTime = topListNow.Subtract(topListStart)
